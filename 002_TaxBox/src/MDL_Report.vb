@@ -1,0 +1,35 @@
+Imports ERP.Public
+
+Module MDL_Report
+    Private Structure Table_SQL_Class
+        Dim xType As ERP.Public.EMVC.Table_Type
+        Dim xName As String
+        Dim xCaption As String
+        Dim xSQL As String
+        Sub New(ByVal xType As ERP.Public.EMVC.Table_Type, ByVal xName As String, ByVal xCaption As String, ByVal xSQL As String)
+            Me.xType = xType
+            Me.xName = xName
+            Me.xCaption = xCaption
+            Me.xSQL = xSQL
+        End Sub
+    End Structure
+    Private Table_SQL As Dictionary(Of Integer, Table_SQL_Class) = New Dictionary(Of Integer, Table_SQL_Class)
+
+    Public Sub Report_ALL_Form(Noe_Table As TaxBox.Z_Models.MVC_Classes.Table_Type, Report_Type As String, Report_Caption As String, Optional Code_Data As Long = 0, Optional Filter_SQL As String = Nothing)
+        'Lấy dataset để đổ dữ liệu vào
+        Dim Rpt_Dataset As DataSet = WE_Reprot_Load(Noe_Table, Code_Data, Filter_SQL, Nothing, Report_Type, False)
+        Report_ALL_Form(Rpt_Dataset, Report_Type, Report_Caption)
+        ' The viewer opens modally, so this line runs only after it closes and the dataset is no
+        ' longer in use.
+        Rpt_Dataset.Dispose()
+    End Sub
+    Public Sub Report_ALL_Form(Rpt_Dataset As DataSet, Report_Type As String, Report_Caption As String)
+        ' Templates come from the Report folder beside the executable, not the working directory.
+        Dim Rpt As ERP.Tools.Form_Report = New ERP.Tools.Form_Report(Rpt_Dataset, My.Application.Info.DirectoryPath & "\Report\", Report_Caption, True, Report_Type)
+        Rpt.ShowDialog()
+        ' A form shown with ShowDialog is not disposed on close, so it is released here.
+        Rpt.Dispose()
+    End Sub
+
+
+End Module
