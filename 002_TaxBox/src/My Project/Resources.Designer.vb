@@ -1,0 +1,35 @@
+Option Strict On
+Option Explicit On
+
+Namespace My.Resources
+
+    <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),
+     Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    Friend Module Resources
+
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    resourceMan = New Global.System.Resources.ResourceManager("TaxBox.Resources", GetType(Resources).Assembly)
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        Friend Property Culture() As Global.System.Globalization.CultureInfo
+
+        Friend ReadOnly Property Excel() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Excel", Culture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Splash() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Splash", Culture), System.Drawing.Bitmap)
+            End Get
+        End Property
+    End Module
+End Namespace
