@@ -132,7 +132,6 @@ Public Class Form_W_Revoke
         End If
         Dim Z_Sample = New TaxBox.Z_TaxCollecting(X_Store.PrivateKey.Value, X_Store.TaxServerURL.Value, X_Store.TaxID.Value)
         Select Case xCls_Object.Send_Status.Value
-            Case 4
             Case Else
                 IS_Save = InquiryReject(Z_Sample, xCls_Object.Send_Peygiry.Value)
         End Select
