@@ -2,7 +2,7 @@ Imports ERP.Public.EMVC
 Imports ERP.Tools
 Imports ERP.Tools.Public_Users
 Imports TaxBox.Z_Models.MVC_Classes
-Imports TaxBox.Z_Models.MVC_Classes.Table_Type
+Imports ERP.Public.EMVC.Table_Type
 
 Public Class Form_List
     Inherits Form

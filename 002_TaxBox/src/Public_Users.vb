@@ -47,7 +47,7 @@ Public Class Public_Users
             Dim Code_Category As Integer = CStr(xCategory)
             Z_Form_Access.Add(New Form_Access(Code_Category, xCategory.ToString(), xClass.Get_Category(Code_Category)))
         Next
-        For Each xTable_Type As MVC_Classes.Table_Type In [Enum].GetValues(GetType(MVC_Classes.Table_Type))
+        For Each xTable_Type As MVC_Classes.Table_Type In [Enum].GetValues(GetType(MVC_Classes.Table_Type)).Cast(Of MVC_Classes.Table_Type)().Distinct()
             Try
                 xClass = Mdl_Public.Load_Class(CStr(xTable_Type))
                 ' Table types with no class get no access entry.
