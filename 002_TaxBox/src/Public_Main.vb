@@ -29,7 +29,7 @@ Public Module Public_Main
 
         Dim xPA As New Data_ParametrCollection()
         xS.User_Name.Set_Param(xPA, User_Name, False)
-        xS.ID_S.Set_Param(xPA, Pass_User, False)
+        xS.ID_S.Set_Param(xPA, xS.Get_Hash(Pass_User), False)
         xS.Status.Set_Param(xPA, 1, False)
         xWhere &= xS.Status.DB_Name_Param(" Where ", " = ")
         xWhere &= xS.User_Name.DB_Name_Param(" AND ", " = ")
