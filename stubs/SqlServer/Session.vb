@@ -145,7 +145,7 @@ Friend Class Session
     End Function
 
     ''' <summary>The columns of a result as SQL Server's types; expressions take the type of their values.</summary>
-    Public Shared Function ReadTable(r As SqliteDataReader) As DataTable
+    Public Shared Function ReadTable(r As SqliteDataReader, Optional hints As Dictionary(Of Integer, Type) = Nothing) As DataTable
         Dim n As Integer = r.FieldCount
         Dim rows As New List(Of Object())
         While r.Read()
@@ -166,6 +166,7 @@ Friend Class Session
         Dim dt As New DataTable
         For i As Integer = 0 To n - 1
             Dim t As Type = ClrType(r.GetDataTypeName(i))
+            If t Is Nothing AndAlso hints IsNot Nothing AndAlso hints.ContainsKey(i) Then t = hints(i)
             Dim vals = rows.Select(Function(x) x(i)).Where(Function(x) x IsNot DBNull.Value).ToList()
             If t Is Nothing Then
                 If vals.Count = 0 Then
@@ -341,6 +342,8 @@ Friend Class Session
                                    (toks(pos + 2).IsWord("AS") OrElse (toks(pos + 2).Kind = TK.Group AndAlso pos + 3 < toks.Count AndAlso toks(pos + 3).IsWord("AS")))
                         Case "VALUES"
                             sawValues = True
+                        Case "IF"
+                            ends = Not (first = "DROP" AndAlso st.Count = 2)
                         Case Else
                             ends = Starts.Contains(u)
                     End Select
@@ -425,12 +428,38 @@ Friend Class Session
         Dim sql As String = tr.Sql(st)
         Using c = Prepare(tr, sql, sc)
             Using r = c.ExecuteReader()
-                Dim dt As DataTable = ReadTable(r)
+                Dim dt As DataTable = ReadTable(r, CastTypes(st))
                 If sc.Results IsNot Nothing Then sc.Results.Add(dt)
                 RowCount = dt.Rows.Count
                 Return dt
             End Using
         End Using
+    End Function
+
+    ''' <summary>The types of the result columns that a top-level SELECT makes with CAST or CONVERT
+    ''' (an expression has no declared type in SQLite), by column index.</summary>
+    Private Shared Function CastTypes(st As List(Of Tok)) As Dictionary(Of Integer, Type)
+        Dim res As New Dictionary(Of Integer, Type)
+        If Not st(0).IsWord("SELECT") Then Return res
+        Dim k As Integer = 1
+        While k < st.Count AndAlso st(k).IsWord("DISTINCT", "ALL", "TOP", "PERCENT", "WITH", "TIES")
+            k += If(st(k).IsWord("TOP"), 2, 1)
+        End While
+        Dim items As New List(Of Tok)
+        While k < st.Count AndAlso Not st(k).IsWord("FROM", "WHERE", "GROUP", "ORDER", "HAVING", "UNION", "INTO", "EXCEPT", "INTERSECT")
+            items.Add(st(k))
+            k += 1
+        End While
+        Dim parts As List(Of List(Of Tok)) = SplitCommas(items)
+        For i As Integer = 0 To parts.Count - 1
+            Dim p As List(Of Tok) = parts(i)
+            If p.Count < 2 OrElse p(1).Kind <> TK.Group OrElse Not p(0).IsWord("CAST", "CONVERT") Then Continue For
+            Dim g As List(Of Tok) = p(1).Items
+            Dim typ As Tok = If(p(0).IsWord("CONVERT"), g(0), g.ElementAtOrDefault(g.FindLastIndex(Function(x) x.IsWord("AS")) + 1))
+            Dim t As Type = If(typ Is Nothing, Nothing, ClrType(typ.Text))
+            If t IsNot Nothing Then res(i) = t
+        Next
+        Return res
     End Function
 
     Private Function NonQuery(st As List(Of Tok), sc As Scope) As Integer
