@@ -30,7 +30,7 @@ Friend Module Public_SMA
 
     End Function
 
-    Public Sub SMA_Classes(ByRef MSH As UC_Grid, xCls_Object As EMVC, Optional ByVal Z_SQL_Option As String = Nothing,
+    Public Sub SMA_Classes(ByRef MSH As ERP.Tools.UC_Grid, xCls_Object As EMVC, Optional ByVal Z_SQL_Option As String = Nothing,
                   Optional ByVal xPA As Data_ParametrCollection = Nothing, Optional ByVal IS_Multi_Select As Boolean = False, Optional Optional_Objects As List(Of String) = Nothing)
 
         If Z_SQL_Option = "2" Then
