@@ -44,9 +44,7 @@ CREATE TABLE S_User_Log (
 )
 GO
 CREATE TABLE S_Setting_Shop (
-    Code_Setting_Shop BIGINT IDENTITY(1,1) NOT NULL CONSTRAINT PK_S_Setting_Shop PRIMARY KEY,
-    Name_Shop NVARCHAR(100) NULL,
-    Date_Update DATETIME NULL
+    Code_Setting_Shop BIGINT IDENTITY(1,1) NOT NULL CONSTRAINT PK_S_Setting_Shop PRIMARY KEY
 )
 GO
 CREATE TABLE S_Version (
@@ -458,8 +456,16 @@ CREATE TABLE SH_Order (
     NEWID_Faktor DECIMAL(28,0) NULL,
     Date_SH_Order VARCHAR(10) NULL,
     Code_Store BIGINT NULL,
+    Code_Checkout BIGINT NULL,
+    Mobile VARCHAR(11) NULL,
+    Description NVARCHAR(500) NULL,
+    OrderSubtotal MONEY NULL,
+    OrderSubTotalDiscount MONEY NULL,
+    OrderDiscount MONEY NULL,
     OrderTotal MONEY NULL,
-    Status TINYINT NOT NULL CONSTRAINT DF_SH_Order_Status DEFAULT (1),
+    DiscountCard MONEY NULL,
+    PaymentCash MONEY NULL,
+    PaymentPOS MONEY NULL,
     Date_Create DATETIME NULL,
     Code_User BIGINT NULL
 )
@@ -470,7 +476,10 @@ CREATE TABLE SH_Order_Items (
     Code_Product BIGINT NOT NULL,
     Quantity DECIMAL(18,4) NULL,
     UnitPrice MONEY NULL,
-    PriceAmount MONEY NULL
+    Discount MONEY NULL,
+    ExtraDiscount MONEY NULL,
+    PriceAmount MONEY NULL,
+    Discount_Description NVARCHAR(200) NULL
 )
 GO
 
@@ -493,6 +502,41 @@ CREATE VIEW V_In_Out AS
 GO
 CREATE VIEW V_Quantity AS
     SELECT Code_Product, Input, OutPut FROM V_In_Out
+GO
+
+-- The views of the linked accounting database (Sarresid): empty until a store names that
+-- database; saving the store (or the upgrade to .045) makes them read it.
+CREATE VIEW V_Sarrsid_Faktor AS
+    SELECT CAST(NULL AS BIGINT) AS Code_W_Faktor, CAST(NULL AS VARCHAR(10)) AS Date_W_Faktor, CAST(NULL AS BIGINT) AS SN_Factor,
+           CAST(NULL AS BIGINT) AS Code_S_Customer, CAST(NULL AS NVARCHAR(50)) AS CustomerName, CAST(NULL AS VARCHAR(11)) AS NationalCode,
+           CAST(NULL AS VARCHAR(10)) AS PostalCode, CAST(NULL AS VARCHAR(20)) AS EconomicalNumber, CAST(NULL AS NVARCHAR(200)) AS ShortDescription,
+           CAST(NULL AS MONEY) AS SUM_Dis, CAST(NULL AS MONEY) AS SUM_TaxA, CAST(NULL AS MONEY) AS SUM_End, 0 AS FaktorType, 0 AS CustomerType
+    WHERE 1 = 0
+GO
+CREATE VIEW V_Sarrsid_Khadamat AS
+    SELECT CAST(NULL AS BIGINT) AS Code_W_Faktor, CAST(NULL AS VARCHAR(10)) AS Date_W_Faktor, CAST(NULL AS BIGINT) AS SN_Factor,
+           CAST(NULL AS BIGINT) AS Code_S_Customer, CAST(NULL AS NVARCHAR(50)) AS CustomerName, CAST(NULL AS VARCHAR(11)) AS NationalCode,
+           CAST(NULL AS VARCHAR(10)) AS PostalCode, CAST(NULL AS VARCHAR(20)) AS EconomicalNumber, CAST(NULL AS NVARCHAR(200)) AS ShortDescription,
+           CAST(NULL AS MONEY) AS SUM_Dis, CAST(NULL AS MONEY) AS SUM_TaxA, CAST(NULL AS MONEY) AS SUM_End, 0 AS FaktorType, 0 AS CustomerType
+    WHERE 1 = 0
+GO
+CREATE VIEW V_Sarrsid_FaktorItems AS
+    SELECT CAST(NULL AS BIGINT) AS ID_Faktor, CAST(NULL AS BIGINT) AS Code_W_Faktor, CAST(NULL AS BIGINT) AS Code_Product,
+           CAST(NULL AS DECIMAL(18,4)) AS Num_Factor, CAST(NULL AS BIGINT) AS Code_P_MeasurementUnits, CAST(NULL AS MONEY) AS Price,
+           CAST(NULL AS MONEY) AS Price_Dis, CAST(NULL AS DECIMAL(5,2)) AS Tax_Rate
+    WHERE 1 = 0
+GO
+CREATE VIEW V_Sarrsid_KhadamatItems AS
+    SELECT CAST(NULL AS BIGINT) AS ID_Faktor, CAST(NULL AS BIGINT) AS Code_W_Faktor, CAST(NULL AS BIGINT) AS Code_Product,
+           CAST(NULL AS DECIMAL(18,4)) AS Num_Factor, CAST(NULL AS BIGINT) AS Code_P_MeasurementUnits, CAST(NULL AS MONEY) AS Price,
+           CAST(NULL AS MONEY) AS Price_Dis, CAST(NULL AS DECIMAL(5,2)) AS Tax_Rate
+    WHERE 1 = 0
+GO
+CREATE VIEW V_Sarresid_Sarfasl AS
+    SELECT CAST(NULL AS BIGINT) AS Code_Customer, 1 AS CustomerType, CAST(NULL AS NVARCHAR(50)) AS CustomerName, CAST(NULL AS VARCHAR(11)) AS Mobile,
+           CAST(NULL AS NVARCHAR(150)) AS ADD_Customer, CAST(NULL AS VARCHAR(10)) AS PostalCode, CAST(NULL AS VARCHAR(11)) AS NationalCode,
+           CAST(NULL AS VARCHAR(11)) AS EconomicalNumber, CAST(NULL AS BIGINT) AS Code_SF
+    WHERE 1 = 0
 GO
 
 -- Functions --------------------------------------------------------------------------------------
@@ -569,5 +613,12 @@ SET IDENTITY_INSERT P_TaxCategory ON
 INSERT INTO P_TaxCategory (Code_P_TaxCategory, Name_P_TaxCategory, Percentage, Code_Country, Status, Code_User, Date_Create, Date_Update, Save_Setting)
 VALUES (1, N'مالیات بر ارزش افزوده', 10, 1, 1, 1, GETDATE(), GETDATE(), 'Save_Setting')
 SET IDENTITY_INSERT P_TaxCategory OFF
-INSERT INTO S_Setting_Shop (Name_Shop, Date_Update) VALUES (N'فروشگاه مرکزی', GETDATE())
+INSERT INTO S_Setting_Shop DEFAULT VALUES
+-- The administrator: user admin, password admin. ID_S is Get_Hash of the password and En_C the
+-- rights to every screen (levels 1 to 5 of each table type), encrypted with PM_EncryptStr under
+-- User_Hash, as the user form stores them.
+INSERT INTO S_User_Setting (Code_User, GUID_User, User_Name, Name_User, Fame_User, ID_S, En_C, Level_U, Status, Code_User_Save, Date_Create, Date_Update, Save_Setting)
+VALUES (1, NEWID(), N'admin', N'مدیر', N'سیستم', '8C6976E5B5410415BDE908BD4DEE15DFB167A9C873FC4BB8A81F6F2AB448A918',
+'UUKy2sUn7feZI57jNRHsOeJD0pstBhSBeOz+erZ3/LbeotI1d1xM1phUVaXEVNPHp6A4spApUpLo5Zf12kQkl9AN7MLS/CDuBdGcGdEhqnhhXmQRURQ/J3iiuWlJDLrXe3g4k5ReI/M+8FPt18RCEpf7b0vy0LolzXaRKUzu1vpgeGZsFAUOHouiRBKnc05OTlp4gRVwpSkrZOHcSYdwE3jWhUV8qlxIho/amNqOz9rBR+J+oSDE0OzCxvC1ysyd5Obt43tgjQxZ4Xt6qSRXDNDhJF0GQ5eQEX7cHkz7k6wL508vPX1ZZj/yjIaTU7U7k/2keu1yvcSKVNUfmKcJtYYiJM4SmkxwmU4wUpSGg7u0Moka+CrdcuQwPdG3VSa5Q8Oii+g9yfiHwzyt81FQ4smysjDZYQez6Ud1GwBmLzYd7v/N0tnWMRStGPgnxl7NMVJBQCpedxvgHBZevxLAoX12q47StuddhbSyLydwimlKfJZjYhK4AoUJ8S6P+C0XFjguk9HFcYcfc/wyS4dxsgCxCPZPI6fo0pFFg6eK3sDg5Gxgrf5wVgvX0KFchA+uTuKyxDebZXWJ6IUEDG626XSZhOBhBbMa22HUil7qS2vOatv4Nu5iJZ5yjafZto43KEvuE4j9QPsY9+rY488R5XRF1Wn+s+9g5ZmoHknpYe6xat2qWWCvCRdjpp7476+sWbi4Onq7cd5Eamfpfo4HchxRe506+Kh1m4l4aSO6vmP/fkwtvBHy0V594V3pHgc5klr+5oofzGyvZ5IslYF5jBUTIGje677sic+GehoB5+nSndtxIoIJ/ORQoQNxdG1HSQPVSFGMUZ2LFXahvmSHB7M6LxZQCXGDnnvlCtYRoEa9mHplZzuHFuTnCpCjJdSeJLAh/ApphCK3W9qufzFxpX5kqT5AQoEq6LHIl7ApzBY7QSvfm3gGMugwflS0yFYq1+bhnlbU9XZdeo/xsSiZO3maUDxFv6r99s3iWLrSblcrHHlS8G01s7Mph+IgeXUfEp+ljWKP4xvHHD6zy7aNE2hCxUVtiQrWP9N0sE2hG38l172dz7577LBbWfSLZLOLSWsP1DCnXnB8Cioxf7xh/40bA0N8SFrci2/W6FN+fMEDwnSFZujBVXfwX+b7dp9uXZaDvlXcAMz7gLC/Q8FFmiDynudYsdfQrMFNnFmJLU3vu2D30DbZYzfl8HX+BpspwTmZxO6A7u0uO7k6mSuHWrzu0+oZHbVlTNEv/rMR8VThq3gJ3VCroDbedEJTNgAPnI/y9kWOrvzM6dLsB5K+0Olmdb9jKfy14Ix4kiolUajbuHF2tqT4jzjv9L2B9femK828qAYIkfzfL3n5ES8DLvU5MBPdCrnCGINLEyOJJJx6G0VQZ3PBjsdxvNPFmWSd0nCGIZy/DqKYOSfmjO5PGelst91ptMtyzdG/b60O98XIRLwyNz+m1YO8MWv91h1D',
+1, 1, 1, GETDATE(), GETDATE(), 'Save_Setting')
 GO
