@@ -32,7 +32,7 @@ Module Public_Data
     ''' <param name="xPA"></param>
     ''' <param name="Optional_SQL"></param>
     ''' <returns></returns>
-    Public Function Data_Get(ByVal xCls_Object As MVC_Classes, ByVal Code_Data As Double, Optional ByVal xPA As Data_ParametrCollection = Nothing, Optional ByVal Optional_SQL As String = Nothing) As Boolean
+    Public Function Data_Get(ByVal xCls_Object As MVC_Classes, Optional ByVal Code_Data As Double = 0, Optional ByVal xPA As Data_ParametrCollection = Nothing, Optional ByVal Optional_SQL As String = Nothing) As Boolean
         ' When the service call fails, an error box is shown using the object's caption before
         ' returning False.
         If Not WS_Data.WS_Data_Table_Open_Class(xCls_Object, Code_Data, xPA, Optional_SQL) Then
@@ -60,7 +60,7 @@ Module Public_Data
     ''' <param name="xCls_Object"></param>
     ''' <param name="Code_Data"></param>
     ''' <returns></returns>
-    Public Function Data_Set(ByVal xCls_Object As MVC_Classes, ByVal Code_Data As Double, Optional ByVal xPA As Data_ParametrCollection = Nothing, Optional ByRef ID_IDENTITY As Double = 0) As Boolean
+    Public Function Data_Set(ByVal xCls_Object As MVC_Classes, Optional ByVal Code_Data As Double = 0, Optional ByVal xPA As Data_ParametrCollection = Nothing, Optional ByRef ID_IDENTITY As Double = 0) As Boolean
         Dim e As SqlException = Nothing
         ' On failure, e holds the SqlException raised by the save. On success, ID_IDENTITY
         ' receives the identity value of the saved row.
@@ -108,7 +108,7 @@ Module Public_Data
     ''' ID_IDENTITY is ByRef and receives the identity value the procedure produces. This overload
     ''' shows the save error box without a caption.
     ''' </summary>
-    Public Function Data_Data_PR(ByVal Name_PR As String, ByVal xPA As Data_ParametrCollection, Optional ByRef ID_IDENTITY As Double = 0) As Boolean
+    Public Function Data_Data_PR(ByVal Name_PR As String, Optional ByVal xPA As Data_ParametrCollection = Nothing, Optional ByRef ID_IDENTITY As Double = 0) As Boolean
         If Not WS_Data.WS_Data_Data_PR(Name_PR, xPA, ID_IDENTITY) Then
             Error_Box_Save()
             Return False
@@ -291,7 +291,7 @@ Module Public_Data
     ''' <param name="TitleAttribute"></param>
     ''' <param name="AltAttribute"></param>
     ''' <returns>Returns the picture code if successful; otherwise, returns 0.</returns>
-    Public Function Data_Save_Picture(PictureData As Object, Code_Picture As Long, Name_S_Picture As String, MimeType As String, TitleAttribute As String, AltAttribute As String) As Long
+    Public Function Data_Save_Picture(PictureData As Object, Code_Picture As Long, Optional Name_S_Picture As String = Nothing, Optional MimeType As String = Nothing, Optional TitleAttribute As String = Nothing, Optional AltAttribute As String = Nothing) As Long
         Dim xCls As New S_Picture
         xCls.Code_S_Picture.Value = Code_Picture
         xCls.PictureData.Value = PictureData
