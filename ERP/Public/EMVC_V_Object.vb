@@ -68,7 +68,8 @@ Namespace [Public]
                 [Date] = 93
                 DateTime_M = 94
                 Date_TimeOfDay = 95
-                ' Persian date text (VarChar); [DateTime] above is a stamp in the views
+                ' Persian date text (VarChar); the Sarresid views also give their Persian date as
+                ' [DateTime], which stays DateTime for the stamps the other models name so
                 Date_Shamsi = 100
                 Date_PersianDate = 101
                 T_Date_Shamsi = 102
