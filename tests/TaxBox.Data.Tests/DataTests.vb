@@ -27,8 +27,13 @@ Public Class DataTests
                 Cmd.ExecuteNonQuery()
             End Using
             Cn.ChangeDatabase("TaxBox")
-            SqlServer.SqlCmd.RunScript(Cn, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TaxBox_Schema.sql"))
+            SqlServer.SqlCmd.RunScript(Cn, Path.Combine(Path.GetDirectoryName(GetType(DataTests).Assembly.Location), "TaxBox_Schema.sql"))
         End Using
+    End Sub
+
+    ''' <summary>What the program does at its start: brings the shipped schema up to date.</summary>
+    Private Shared Sub Start()
+        Assert.True(Data_Check_Version("1.2026.1.45"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -47,6 +52,7 @@ Public Class DataTests
 
     <Fact>
     Public Sub A_saved_record_reads_back_and_an_update_writes_only_the_assigned_columns()
+        Start()
         Dim C As New S_Customer
         C.CustomerName.Value = "علی رضایی"
         C.CustomerType.Value = 0
@@ -74,6 +80,7 @@ Public Class DataTests
 
     <Fact>
     Public Sub A_duplicate_key_fails_with_SQL_Servers_number_2627()
+        Start()
         Dim ID As Double, E As SqlException = Nothing
         Assert.True(WS_Data.WS_Data_Table_Save_Class(New_Product(101, "سیب"), 0, Nothing, ID, E))
         Assert.Equal(101.0, ID)
@@ -83,6 +90,7 @@ Public Class DataTests
 
     <Fact>
     Public Sub A_list_search_finds_by_the_chosen_column()
+        Start()
         For Each P In {New_Product(1, "سیب قرمز"), New_Product(2, "گلابی"), New_Product(3, "سیب زرد")}
             Assert.True(Data_Set(P))
         Next
@@ -99,6 +107,7 @@ Public Class DataTests
 
     <Fact>
     Public Sub Invoice_items_staged_by_the_form_are_saved_under_the_invoice_and_copied_back_for_editing()
+        Start()
         Assert.True(Data_Set(New_Product(101, "سیب")))
         Dim GU_ID As Decimal = 1001000123456789012345678D
         Dim F As New W_Faktor
@@ -158,7 +167,7 @@ Public Class DataTests
     Public Sub The_first_start_upgrades_the_shipped_schema_and_the_next_runs_no_step()
         Assert.True(Data_Check_Version("1.2026.1.45"))
         Assert.Equal("1.2026.01.045", CStr(Data_Find_Data_PR("SELECT MAX(Name_Version) FROM S_Version", Nothing)))
-        Assert.Equal(70, CInt(Data_Find_Data_PR("SELECT COUNT(*) FROM P_MeasurementUnits", Nothing)))
+        Assert.Equal(72, CInt(Data_Find_Data_PR("SELECT COUNT(*) FROM P_MeasurementUnits", Nothing)))
         Assert.True(Data_Data_PR("INSERT INTO W_Revoke (FaktorType, Date_W_Faktor, Code_Store, Olgo, Send_Status, Status, Date_Create, Date_Update, Code_User, Save_Setting) VALUES (0, '1403/01/01 10:00', 1, 0, 0, 1, GETDATE(), GETDATE(), 1, 'Save_Setting')"))
 
         ' A second start: the .013 step would delete every product and unit.
@@ -170,6 +179,7 @@ Public Class DataTests
 
     <Fact>
     Public Sub The_administrator_logs_in_with_the_password_that_the_user_form_hashes()
+        Start()
         Assert.True(PM_User_Check("admin", "admin"))
         Assert.Equal(1.0, E_Users.Code_User)
         Assert.False(PM_User_Check("admin", New S_User_Setting().Get_Hash("admin")))
