@@ -22,6 +22,13 @@ Public Class Form_RPT_List
     Dim RS_Date_Report_Az As String
     Dim RS_Date_Report_Ta As String
     Dim RS_Report_Type As Integer
+
+    ''' <summary>The report that the branch report (Form_Report_Store) opens: the Timer1 cases.</summary>
+    Public Enum E_Report_Type
+        Order = 1
+        Order_Items = 2
+        In_Out = 3
+    End Enum
     Dim SQL_Option_Click As String
     '--------------------------- 
     Sub New(Optional ByVal RS_Code_Store As Long = 0,

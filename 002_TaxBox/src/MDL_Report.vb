@@ -23,6 +23,23 @@ Module MDL_Report
         ' longer in use.
         Rpt_Dataset.Dispose()
     End Sub
+    ''' <summary>
+    ''' The data a report prints: the list of the table type, narrowed to one record by Code_Data
+    ''' or by Filter_SQL (" AND ..."), as the one table of a DataSet named Report_Type.
+    ''' </summary>
+    Private Function WE_Reprot_Load(Noe_Table As TaxBox.Z_Models.MVC_Classes.Table_Type, Code_Data As Long, Filter_SQL As String, xPA As ERP.Data.Data_ParametrCollection, Report_Type As String, IS_Multi_Select As Boolean) As DataSet
+        Dim xCls As TaxBox.Z_Models.MVC_Classes = Load_Class(Noe_Table)
+        Dim DT As New DataTable(Report_Type)
+        If xPA Is Nothing Then xPA = New ERP.Data.Data_ParametrCollection
+        If Code_Data <> 0 Then
+            Filter_SQL &= " AND " & xCls.Z_Name_PK & " = " & EMVC.Code_Param
+            xCls.Add_Code_Param(xPA, Code_Data)
+        End If
+        Public_Data.Data_List(xCls, DT, Filter_SQL, xPA, Nothing, Nothing, Nothing, IS_Multi_Select)
+        Dim DS As New DataSet
+        DS.Tables.Add(DT)
+        Return DS
+    End Function
     Public Sub Report_ALL_Form(Rpt_Dataset As DataSet, Report_Type As String, Report_Caption As String)
         ' Templates come from the Report folder beside the executable, not the working directory.
         Dim Rpt As ERP.Tools.Form_Report = New ERP.Tools.Form_Report(Rpt_Dataset, My.Application.Info.DirectoryPath & "\Report\", Report_Caption, True, Report_Type)
