@@ -24,6 +24,8 @@ Namespace Tools
             CmdExit = New System.Windows.Forms.Button()
             SuspendLayout()
             RightToLeft = RightToLeft.Yes
+            ' The forms' designers lay out (AutoScaleDimensions 12 x 29) for this font.
+            Font = New Font("B Traffic", 12.0!, FontStyle.Bold)
             StartPosition = FormStartPosition.CenterScreen
             ClientSize = New Size(800, 450)
             GroupBox1.Bounds = New Rectangle(3, 379, 794, 68)
