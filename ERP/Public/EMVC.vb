@@ -317,7 +317,8 @@ Namespace [Public]
                 If IS_Identity AndAlso String.Equals(V.DB_Name, Z_Name_PK, StringComparison.OrdinalIgnoreCase) Then Continue For
                 If Cols.Exists(Function(C) String.Equals(C.DB_Name, V.DB_Name, StringComparison.OrdinalIgnoreCase)) Then Continue For
                 Cols.Add(V)
-                V.Set_Param(xPA, V.Value)
+                ' A required (NOT NULL) column left Nothing is saved as its empty value (0 or "").
+                V.Set_Param(xPA, If(V.Value Is Nothing AndAlso V.IS_Required, V.Value_NotNull, V.Value))
             Next
             If Cols.Count = 0 Then Return Nothing
             Dim PK_Cols = Cols.Where(Function(C) String.Equals(C.DB_Name, Z_Name_PK, StringComparison.OrdinalIgnoreCase))

@@ -145,29 +145,25 @@ Public Class Tax_Tests
             Send(Code)
             Serials.Add(CStr(Invoice(Code).Send_Serial.Value))
         Next
-        ' The first is sent from the revoke form; the second was sent and left at 4 (the system
-        ' was busy) and is inquired again.
-        Dim Pending As String = Z.Revoke_Faktor("A1B2C3", "10101010101", 0, 1, 2, "1403/05/13", Serials(1), Nothing, Nothing)
-        Dim Codes As New List(Of Long)
-        For Each Status As Integer In {0, 4}
-            Dim R As New W_Revoke
-            R.FaktorType.Value = 1
-            R.Olgo.Value = 0
-            R.Date_W_Faktor.Value = "1403/05/13"
-            R.Code_Store.Value = 1
-            R.Serial_For_Revoke.Value = Serials(Codes.Count)
-            R.Send_Status.Value = Status
-            R.Send_Peygiry.Value = If(Status = 4, Pending, Nothing)
-            R.Status.Value = 1
-            R.Date_Create.Value = Now
-            R.Date_Update.Value = Now
-            R.Code_User.Value = 1
-            R.Save_Setting.Value = "test"
-            Dim Code As Double
-            Assert.True(Public_Data.Data_Set(R, 0, Nothing, Code))
-            Codes.Add(CLng(Code))
-        Next
-        Dim Form As New Form_W_Revoke(Codes(0))
+        ' The first is made, saved and sent from the revoke form; the second was sent and left at 4
+        ' (the system was busy) and is inquired again.
+        Dim Form As New Form_W_Revoke()
+        Form.Show()
+        Pump()
+        Form.Code_Store.Value = 1
+        Form.Serial_For_Revoke.Value = Serials(0)
+        Form.CmdSave.PerformClick()
+        Pump()
+        Dim Codes As New List(Of Long) From {CLng(Public_Data.Data_Find_Data_PR("SELECT MAX(Code_W_Revoke) FROM W_Revoke", Nothing))}
+        Dim Pending As New W_Revoke
+        Assert.True(Public_Data.Data_Get(Pending, Codes(0)))
+        Pending.Serial_For_Revoke.Value = Serials(1)
+        Pending.Send_Status.Value = 4
+        Pending.Send_Peygiry.Value = Z.Revoke_Faktor("A1B2C3", "10101010101", 0, 1, 2, "1403/05/13", Serials(1), Nothing, Nothing)
+        Dim Pending_Code As Double
+        Assert.True(Public_Data.Data_Set(Pending, 0, Nothing, Pending_Code))
+        Codes.Add(CLng(Pending_Code))
+        Form = New Form_W_Revoke(Codes(0))
         Form.Show()
         Pump()
         Form.cmd_Send.PerformClick()
@@ -177,9 +173,9 @@ Public Class Tax_Tests
         Pump()
         Form.cmd_Inquiry.PerformClick()
         Pump()
-        For Each Code As Long In Codes
+        For Each Saved As Long In Codes
             Dim R As New W_Revoke
-            Assert.True(Public_Data.Data_Get(R, Code))
+            Assert.True(Public_Data.Data_Get(R, Saved))
             Assert.Equal(5, CInt(R.Send_Status.Value))
         Next
     End Sub
