@@ -25,6 +25,7 @@ Public Class Form_P_MeasurementUnits
             Name_P_TaxCategory.Value = xCls_Object.Name_P_MeasurementUnits.Value_NotNull()
             Percentage.Value = xCls_Object.SN_MU.Value_NotNull()
             OldCode.Value = xCls_Object.OldCode.Value_NotNull
+            Status.Value = xCls_Object.Status.Value_NotNull
         End If
     End Sub
     Private Sub S_Data(ByRef ID_IDENTITY As Double, ByRef Result As Boolean) Handles MyBase.Z_S_Data

@@ -28,6 +28,7 @@ Public Class Form_P_TaxCategory
         Name_P_TaxCategory.Value = xCls_Object.Name_P_TaxCategory.Value_NotNull
         Percentage.Value = xCls_Object.Percentage.Value_NotNull
         Code_Country.Value = xCls_Object.Code_Country.Value_NotNull
+        Status.Value = xCls_Object.Status.Value_NotNull
 
     End Sub
 

@@ -22,6 +22,7 @@ Public Class Form_S_POS
                 Me.Code_Store.Value = xCls_Object.Code_Store.Value_NotNull
                 Me.Code_Bank.Value = xCls_Object.Code_Bank.Value_NotNull
                 Me.Status.Value = xCls_Object.Status.Value_NotNull
+                Me.ShortDescription.Value = xCls_Object.ShortDescription.Value_NotNull
                 ' Once an existing record has loaded, the branch box is locked, so an edit cannot
                 ' move the terminal to another branch.
                 Code_Store.Enabled = False
@@ -37,6 +38,7 @@ Public Class Form_S_POS
             .Code_Store.Value = Me.Code_Store.Value
             .Code_Bank.Value = Me.Code_Bank.Value
             .Status.Value = Me.Status.Value
+            .ShortDescription.Value = Me.ShortDescription.Value
             .Code_User.Value = E_Users.Code_User
             .Date_Create.Value = Now
             .Date_Update.Value = Now

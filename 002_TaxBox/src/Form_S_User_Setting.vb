@@ -69,8 +69,8 @@ Public Class Form_S_User_Setting
         End If
     End Sub
     Private Sub S_Data(ByRef ID_IDENTITY As Double, ByRef Result As Boolean) Handles Me.Z_S_Data
-        ' The same key encrypts En_C, PLW and LVU below. L_Data decrypts with User_Hash(False), so
-        ' the argument here affects whether the rights can be read back.
+        ' The same key encrypts En_C, PLW and LVU below. User_Hash gives one key whatever the
+        ' argument, so the rights read back in L_Data and at login after any save.
         Dim Save_Hash As String = xCls_Object.User_Hash(Pass1.Enabled)
 
         Dim New_User As New Z_Models.S_User_Setting
@@ -281,9 +281,9 @@ _9:     ' 9
     End Sub
 
     ''' <summary>
-    ''' Returns the Fild1 ids of the checked top-level rows and their direct children, joined by
-    ''' commas. For example, ",3,17" becomes "3,17". It returns an empty string when nothing is
-    ''' checked.
+    ''' Returns the Fild1 ids of the checked rows (MSH.Rows holds every row of the tree, so a checked
+    ''' child comes again under its parent), joined by commas. For example, ",3,17" becomes "3,17".
+    ''' It returns an empty string when nothing is checked.
     ''' </summary>
     Private Function MSH_Get_Select() As String
         Dim Select_String = ""

@@ -34,6 +34,7 @@ Public Class Form_W_Provider
 
         Name_Provider.Value = xCls_Object.Name_Provider.Value_NotNull
         Status.Value = xCls_Object.Status.Value_NotNull
+        ShortDescription.Value = xCls_Object.ShortDescription.Value_NotNull
         Gender.Value = xCls_Object.CustomerType.Value_NotNull
         PostalCode.Value = xCls_Object.PostalCode.Value_NotNull
         NationalCode.Value = xCls_Object.NationalCode.Value_NotNull
@@ -57,6 +58,7 @@ Public Class Form_W_Provider
             .EconomicalNumber.Value = EconomicalNumber.Value
 
             .Status.Value = Status.Value
+            .ShortDescription.Value = ShortDescription.Value
             .Code_User.Value = E_Users.Code_User
             .Date_Create.Value = Now
             .Date_Update.Value = Now

@@ -140,7 +140,7 @@ Public Class W_Provider
     Inherits MVC_Classes
     Public Property Code_Provider As New V_Object("Code_Provider", "کد تامین کننده", V_Object.DataType.int, 0, True, V_Object.List_View_Type.Show)
     Public Property Name_Provider As New V_Object("Name_Provider", "نام تامین کننده", V_Object.DataType.Nvarchar, 100, True, V_Object.List_View_Type.Show)
-    Public Property CustomerType As New V_Object("CustomerType", "نوع شخص", V_Object.DataType.bit, 1, True, V_Object.List_View_Type.Hide)
+    Public Property CustomerType As New V_Object("CustomerType", "نوع شخص", V_Object.DataType.int, 1, True, V_Object.List_View_Type.Hide)
     Public Property PostalCode As New V_Object("PostalCode", "کد پستی", V_Object.DataType.Varchar, 12, False, V_Object.List_View_Type.Hide)
     Public Property NationalCode As New V_Object("NationalCode", "کد ملی", V_Object.DataType.Varchar, 10, False, V_Object.List_View_Type.Hide)
     Public Property Shobe_CS As New V_Object("Shobe_CS", "کد شعبه", V_Object.DataType.Varchar, 10, False, V_Object.List_View_Type.Hide)

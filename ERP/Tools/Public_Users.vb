@@ -13,10 +13,10 @@ Namespace Tools
         Public Z_ENC_Acces As String() = New String() {}
 
         ''' <summary>
-        ''' The rights tree of the user form: each screen of Z_Form_Access once, then its five
-        ''' rights (view, new, edit, delete, print) under it. Columns: "..." (ticked), Fild1 (the
-        ''' screen's type, or the right's access code: level * 1000 + type), Fild2 (caption),
-        ''' Fild3 (a right's screen; empty for a screen).
+        ''' The rights tree of the user form: the categories, each screen of Z_Form_Access once under
+        ''' its category, then its five rights (view, new, edit, delete, print) under it. Columns:
+        ''' "..." (ticked), Fild1 (the category's code, the screen's type, or the right's access
+        ''' code: level * 1000 + type), Fild2 (caption), Fild3 (the row's parent; empty for a category).
         ''' </summary>
         Public Function Z_To_Table() As DataTable
             Dim DT As New DataTable
@@ -28,8 +28,11 @@ Namespace Tools
             For Each A As Form_Access In Z_Form_Access
                 If Not A.IS_Category AndAlso Not Screens.Exists(Function(S) S.Code = A.Code) Then Screens.Add(A)
             Next
+            For Each A As Form_Access In Z_Form_Access
+                If A.IS_Category AndAlso Screens.Exists(Function(S) S.Category = A.Code) Then DT.Rows.Add(False, A.Code, A.Caption, DBNull.Value)
+            Next
             For Each A As Form_Access In Screens
-                DT.Rows.Add(False, A.Code, A.Caption, DBNull.Value)
+                DT.Rows.Add(False, A.Code, A.Caption, A.Category)
             Next
             Dim Rights As String() = {"اجازه مشاهده", "اجازه ایجاد", "اجازه اصلاح", "اجازه حذف", "اجازه چاپ"}
             For Each A As Form_Access In Screens

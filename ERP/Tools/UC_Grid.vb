@@ -250,10 +250,10 @@ Namespace Tools
             End Get
         End Property
 
-        ''' <summary>The top-level rows, in the order shown.</summary>
+        ''' <summary>Every row, those of a tree's inner levels too, in the order of the data.</summary>
         Public ReadOnly Property Rows As Janus.Windows.GridEX.GridEXRow()
             Get
-                Return Grid.GetRows()
+                Return Grid.GetDataRows()
             End Get
         End Property
 
