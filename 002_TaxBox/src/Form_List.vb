@@ -117,6 +117,7 @@ Public Class Form_List
             If XDIAL = Windows.Forms.DialogResult.Yes Then
                 Code_Data = Me.Code_Data
                 Code_Data_List = Me.Code_Data_List
+                Data_Name_List = Me.Data_Name_List
 
             Else
                 If IS_Multi_Select Then

@@ -8,7 +8,7 @@ Public Class P_Category
     Inherits MVC_Classes
     Public Property Code_P_Category As New V_Object("Code_P_Category", "کد دسته بندی", V_Object.DataType.Bigint, 0, True, V_Object.List_View_Type.Show)
     Public Property Name_P_Category As New V_Object("Name_P_Category", "نام دسته بندی", V_Object.DataType.Nvarchar, 50, True, V_Object.List_View_Type.Show)
-    Public Property Code_Category_Parent As New V_Object("Code_Category_Parent", "دسته بندی بالاتر", False, 135, V_Object.List_View_Type.Hide, True, V_Object.DataType.Bigint)
+    Public Property Code_Category_Parent As New V_Object("Code_Category_Parent", "دسته بندی بالاتر", False, 135, V_Object.List_View_Type.Show, True, V_Object.DataType.Bigint)
     Public Property Description As New V_Object("Description", "توضیحات", V_Object.DataType.Nvarchar, 150, False, V_Object.List_View_Type.Show)
     Public Property Status As New V_Object("Status", "وضعیت", V_Object.DataType.bit, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Create As New V_Object("Date_Create", "تاریخ ثبت اولیه", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Hide)
