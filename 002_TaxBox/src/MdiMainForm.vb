@@ -79,17 +79,22 @@ Public Class MdiMainForm
     ''' </summary>
     Private Sub From_Disposed(ByVal sender As Object, ByVal e As EventArgs)
         TabControl1.TabPages.Remove(sender.Tab_ID)
+        ' Mono leaves the tab that takes the removed one's place hidden.
+        If TabControl1.SelectedTab IsNot Nothing Then TabControl1.SelectedTab.Show()
         If TabControl1.TabPages.Count = 0 Then TabControl1.Visible = False
     End Sub
     ''' <summary>
     ''' Hosts a form inside a new tab. TopLevel must be False before the form is added to the tab's
     ''' controls, or WinForms will not accept it as a child control. Tab_ID records the tab so
-    ''' From_Disposed can remove it later.
+    ''' From_Disposed can remove it later. In the tab the form has no title bar of its own (its Exit
+    ''' button closes it), and a maximized form fills the tab.
     ''' </summary>
     Public Sub Form_Load(ByVal FRM As ERP.Tools.Form)
         TabControl1.Visible = True
         Dim NewTab As New TabPage()
         FRM.TopLevel = False
+        FRM.FormBorderStyle = FormBorderStyle.None
+        If FRM.WindowState = FormWindowState.Maximized Then FRM.WindowState = FormWindowState.Normal : FRM.Dock = DockStyle.Fill
         FRM.Tab_ID = NewTab
         ' Centers the form in the tab control. For a 967x514 area and a 400x300 form, Top = 107
         ' and Left = 283.5, which converts to 284. A form larger than the area gets a negative
@@ -99,6 +104,7 @@ Public Class MdiMainForm
         NewTab.Controls.Add(FRM)
         NewTab.BackColor = Me.BackColor
         TabControl1.TabPages.Add(NewTab)
+        TabControl1.SelectedTab = NewTab
         AddHandler FRM.Disposed, AddressOf From_Disposed
         ' If Show throws, the tab and form are taken out again so no empty tab is left behind.
         Try
