@@ -26,7 +26,7 @@ Partial Class Form_P_Add_Scan
         Me.Price = New ERP.Tools.UC_TextBox()
         Me.GroupBox2 = New ERP.Tools.GroupBox()
         Me.Price_Pish = New ERP.Tools.UC_TextBox()
-        Me.Cmd_Add = New System.Windows.Forms.Button()
+        Me.Cmd_Add = New Button()
         Me.Code_P_Category = New TaxBox.UC_SH()
         Me.Gtin = New ERP.Tools.UC_TextBox()
         Me.Name_Product = New ERP.Tools.UC_TextBox()
