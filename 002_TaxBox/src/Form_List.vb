@@ -97,14 +97,15 @@ Public Class Form_List
             If Form_Access.IS_Print = False Then cmdPrint.Visible = False
         End If
 
-        ' Without list rights the form is disposed here, before any selection dialog can be shown.
-        If Form_Access.IS_List = False Then
+        ' Without list rights the form is disposed here, before any selection dialog can be shown. A
+        ' table with no access entry opens as its table type allows.
+        If Form_Access IsNot Nothing AndAlso Form_Access.IS_List = False Then
             Me.Dispose()
             Exit Sub
         Else
             MSH.BGNT.Visible = False
             MSH.TOPCOUNT.Visible = True
-            If Form_Access.IS_List Then MSH.TOPCOUNT.SelectedIndex = 2
+            If Form_Access Is Nothing OrElse Form_Access.IS_List Then MSH.TOPCOUNT.SelectedIndex = 2
         End If
 
         MSH.Z_Resize_Auto(0)
@@ -136,7 +137,7 @@ Public Class Form_List
         End If
     End Sub
     Private Sub Form_List_Load(sender As Object, e As EventArgs) Handles Me.Load
-        If Form_Access.IS_List = False Then
+        If Form_Access IsNot Nothing AndAlso Form_Access.IS_List = False Then
             Public_Main.PM_MsgBox("شماره اجاره مشاهده این فرم را ندارد", Public_Error.Msg_Type.Warning, "", Public_Error.MSG_Button_Type.OK)
             Me.Close()
         End If

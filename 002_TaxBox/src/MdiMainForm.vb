@@ -94,6 +94,7 @@ Public Class MdiMainForm
         Dim NewTab As New TabPage()
         FRM.TopLevel = False
         FRM.FormBorderStyle = FormBorderStyle.None
+        FRM.StartPosition = FormStartPosition.Manual
         If FRM.WindowState = FormWindowState.Maximized Then FRM.WindowState = FormWindowState.Normal : FRM.Dock = DockStyle.Fill
         FRM.Tab_ID = NewTab
         ' Centers the form in the tab control. For a 967x514 area and a 400x300 form, Top = 107

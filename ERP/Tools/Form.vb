@@ -49,12 +49,9 @@ Namespace Tools
 
         ''' <summary>
         ''' The bar keeps to its edge of the form from here on: anchored only now, once the derived
-        ''' form's designer has placed everything. A form maximized in a tab has already been
-        ''' resized, so the bar is first put back along its edge, as wide as the form.
+        ''' form's designer has placed everything.
         ''' </summary>
         Protected Overrides Sub OnLoad(e As EventArgs)
-            GroupBox1.SetBounds(3, 0, ClientSize.Width - 6, GroupBox1.Height, BoundsSpecified.X Or BoundsSpecified.Width)
-            IS_GP_Bottom = _IS_GP_Bottom
             GroupBox1.Anchor = If(_IS_GP_Bottom, AnchorStyles.Bottom, AnchorStyles.Top) Or AnchorStyles.Left Or AnchorStyles.Right
             MyBase.OnLoad(e)
         End Sub
