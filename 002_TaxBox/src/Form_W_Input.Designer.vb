@@ -45,7 +45,7 @@ Partial Class Form_W_Input
         Me.TMI_Delete = New System.Windows.Forms.ToolStripMenuItem()
         Me.TabPage2 = New System.Windows.Forms.TabPage()
         Me.UC_Pic1 = New ERP.Tools.UC_Pic()
-        Me.CMD_Import_Excel = New System.Windows.Forms.Button()
+        Me.CMD_Import_Excel = New Button()
         Me.Code_Store = New TaxBox.Z_Store()
         Me.GroupBox1.SuspendLayout()
         Me.TabControl1.SuspendLayout()

@@ -50,7 +50,8 @@ Namespace Data
 
         ''' <summary>
         ''' Adds every parameter to a provider command: a SqlCommand gets the SqlDbType itself, any
-        ''' other provider the matching DbType.
+        ''' other provider the matching DbType. An empty text for a column that is not text (a box
+        ''' left empty) goes as NULL.
         ''' </summary>
         Public Sub Fill_Command(ByVal Command As DbCommand)
             For Each P As Data_Parametr In Items
@@ -64,6 +65,7 @@ Namespace Data
                 If P.IS_Output Then DP.Direction = ParameterDirection.InputOutput
                 If P.Size > 0 Then DP.Size = P.Size
                 DP.Value = If(P.Value, DBNull.Value)
+                If "".Equals(P.Value) AndAlso Not {SqlDbType.VarChar, SqlDbType.NVarChar, SqlDbType.Char, SqlDbType.NChar, SqlDbType.Text, SqlDbType.NText}.Contains(P.Type) Then DP.Value = DBNull.Value
                 Command.Parameters.Add(DP)
             Next
         End Sub

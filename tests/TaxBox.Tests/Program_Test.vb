@@ -19,6 +19,7 @@ Public MustInherit Class Program_Test
     ''' <summary>How the next message boxes are answered: True presses the accept button (Yes or OK).</summary>
     Protected Answer As Boolean = True
     Private WithEvents Watcher As New Timer With {.Interval = 50, .Enabled = True}
+    Private ReadOnly Dialogs As New List(Of KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form)))
 
     Protected Sub New(Optional ByVal Sign_In As Boolean = True)
         If Template Is Nothing Then Template = Make_Template()
@@ -68,8 +69,18 @@ Public MustInherit Class Program_Test
         Loop While Now < Until
     End Sub
 
+    ''' <summary>The next modal form of type T that shows is handed to Act, which fills it and closes it.</summary>
+    Protected Sub On_Dialog(Of T As System.Windows.Forms.Form)(ByVal Act As Action(Of T))
+        Dialogs.Add(New KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form))(GetType(T), Sub(F) Act(DirectCast(F, T))))
+    End Sub
+
     Private Sub Watcher_Tick(sender As Object, e As EventArgs) Handles Watcher.Tick
         For Each F As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+            If Dialogs.Count > 0 AndAlso F.Modal AndAlso F.Visible AndAlso F.GetType() Is Dialogs(0).Key Then
+                Dim Act = Dialogs(0).Value
+                Dialogs.RemoveAt(0)
+                Act(F)
+            End If
             If F.GetType().Name = "Form_Msg" AndAlso F.Visible Then
                 Messages.Add(String.Join(" ", F.Controls.OfType(Of System.Windows.Forms.Label)().Select(Function(L) L.Text)))
                 Dim B As IButtonControl = If(Answer OrElse F.CancelButton Is Nothing, F.AcceptButton, F.CancelButton)
