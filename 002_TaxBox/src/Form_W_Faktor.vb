@@ -522,6 +522,7 @@ Partial Public Class Form_W_Faktor
         Olgo.SelectedIndex = 0
     End Sub
     Private Sub PaymentType_SelectedIndexChanged(ByVal Sender As Object, ByVal e As System.EventArgs) Handles PaymentType.SelectedIndexChanged
+        SUM_Naghd.Enabled = True
         Select Case PaymentType.SelectedIndex
             Case 0 '    نقد
                 SUM_Naghd.Valid_AND_Visible(True)
@@ -530,6 +531,7 @@ Partial Public Class Form_W_Faktor
                 SUM_Naghd.Value = SUM_End.Value
             Case 1 '    نسیه
                 SUM_Naghd.Valid_AND_Visible(False)
+                SUM_Naghd.Value = 0
             Case 2 '    نقد/نسیه
                 SUM_Naghd.Valid_AND_Visible(True)
         End Select
@@ -581,11 +583,7 @@ Partial Public Class Form_W_Faktor
 
         Using DT As DataTable = Import_File()
             If DT Is Nothing = False Then
-                ' The spreadsheet must have at least two columns. They are renamed here to the
-                ' names SQL_From_Excel expects.
-                DT.Columns(0).ColumnName = "Barcode"
-                DT.Columns(1).ColumnName = "Num_Faktor"
-
+                ' SQL_From_Excel reads the sheet's columns as Import_File names them, F1 to F7.
                 If Data_Table_To_SQL("Import_Excel_Create", "TMP_X1", DT, Nothing) = False Then Exit Sub
 
                 Dim P As New Data_ParametrCollection

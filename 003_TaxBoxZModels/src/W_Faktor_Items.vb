@@ -87,14 +87,14 @@ Public Class W_Faktor_Items
     End Function
     ''' <summary>
     ''' Returns one row of totals for the invoice with the given NEWID_Faktor. With no lines,
-    ''' Count is 0 and every SUM is NULL. SUM_Dis multiplies the discount by the quantity, while
-    ''' SUM_AfterDis subtracts it once per line. SUM_End and SUM_Naghd_Tax have no ISNULL, so
+    ''' Count is 0 and every SUM is NULL. Price_Dis is the discount of the whole line, as the line
+    ''' form enters it. SUM_End and SUM_Naghd_Tax have no ISNULL, so
     ''' rows with NULL in those columns are left out.
     ''' </summary>
     Function SQL_SUM_Calculate() As String
         Dim SQL = $"SELECT Count(*)
             ,SUM({Num_Factor.DB_Name} * {Price.DB_Name}) AS [SUM_BeforeDis]
-            ,SUM({Num_Factor.DB_Name} * ISNULL({Price_Dis.DB_Name},0)) AS [SUM_Dis]
+            ,SUM(ISNULL({Price_Dis.DB_Name},0)) AS [SUM_Dis]
             ,SUM(({Num_Factor.DB_Name} * {Price.DB_Name}) - ISNULL({Price_Dis.DB_Name},0)) AS [SUM_AfterDis]
             ,SUM(ISNULL({Tax_Price.DB_Name},0)) AS [SUM_TaxA]
             ,SUM(ISNULL({Tax_Price_Other1.DB_Name},0)+ISNULL({Tax_Price_Other2.DB_Name},0)) AS [SUM_TaxOther]
@@ -133,7 +133,8 @@ Public Class W_Faktor_Items
     ''' <summary>
     ''' Builds an insert that copies spreadsheet rows into the staging table. Table_N is written
     ''' into the SQL as it stands, so it must be a table name whose columns F1 to F7 hold, in
-    ''' order: product code, quantity, unit code, price, discount, tax rate and cash paid.
+    ''' order: product code, quantity, unit code, price, discount, tax rate and cash paid. The
+    ''' sheet's discount is per piece; the line's is the quantity times it.
     ''' </summary>
     Function SQL_From_Excel(Table_N As String) As String
         Dim SQL = $"Insert into W_Faktor_Items_TMP (NEWID_Faktor, Code_W_Faktor, Code_Product, Num_Factor, Code_P_MeasurementUnits, Price, Price_Dis, Tax_Rate, Tax_Price, SUM_Price, Price_Naghd, Price_Naghd_Tax, Price_Arz, Price_ArzTabdil, Arz_type, Tax_Type_Other1, Tax_Rate_Other1, Tax_Price_Other1, Tax_Type_Other2, Tax_Rate_Other2, Tax_Price_Other2, Price_Ojrat, Price_Sod, Price_Hagh, Price_Ojrat_SUM, PeymanCode, Date_Update)
@@ -143,7 +144,7 @@ Public Class W_Faktor_Items
         ,F2 as {Num_Factor.DB_Name} 
         ,F3 AS {Code_P_MeasurementUnits.DB_Name} 
         ,F4 as {Price.DB_Name} 
-        ,F5 as {Price_Dis.DB_Name} 
+        ,F2*F5 as {Price_Dis.DB_Name} 
         ,F6 as {Tax_Rate.DB_Name} 
         ,(((F2* (F4-F5))/100)*F6) as {Tax_Price.DB_Name} 
         ,(((F2* (F4-F5))/100)*F6) + (F2* (F4-F5)) as {SUM_Price.DB_Name} 

@@ -39,6 +39,33 @@ Public Class Invoice_Tests
         Grid.Value = CType(Grid.DataSource, DataTable).Rows.Cast(Of DataRow)().First(Function(R) Val(R(Caption).ToString()) = Value)(0)
     End Sub
 
+    ''' <summary>A one-sheet .xlsx file of these rows (numbers, or text for strings), picked in the next file dialog.</summary>
+    Private Sub Choose_Sheet(ByVal ParamArray Rows As Object()())
+        Dim Name As String = Path.Combine(Folder, Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim Cell = Function(V As Object) If(TypeOf V Is String, $"<c t=""inlineStr""><is><t>{V}</t></is></c>", $"<c><v>{V}</v></c>")
+        Dim Parts As New Dictionary(Of String, String) From {
+            {"[Content_Types].xml", "<Types xmlns=""http://schemas.openxmlformats.org/package/2006/content-types""><Default Extension=""rels"" ContentType=""application/vnd.openxmlformats-package.relationships+xml""/><Default Extension=""xml"" ContentType=""application/xml""/><Override PartName=""/xl/workbook.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.sheet.main+xml""/><Override PartName=""/xl/worksheets/sheet1.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml""/></Types>"},
+            {"_rels/.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/officeDocument"" Target=""xl/workbook.xml""/></Relationships>"},
+            {"xl/workbook.xml", "<workbook xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships""><sheets><sheet name=""Sheet1"" sheetId=""1"" r:id=""rId1""/></sheets></workbook>"},
+            {"xl/_rels/workbook.xml.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/worksheet"" Target=""worksheets/sheet1.xml""/></Relationships>"},
+            {"xl/worksheets/sheet1.xml", "<worksheet xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main""><sheetData>" &
+                String.Concat(Rows.Select(Function(R) "<row>" & String.Concat(R.Select(Cell)) & "</row>")) & "</sheetData></worksheet>"}}
+        Using Zip = IO.Compression.ZipFile.Open(Name, IO.Compression.ZipArchiveMode.Create)
+            For Each Part In Parts
+                Using W As New StreamWriter(Zip.CreateEntry(Part.Key).Open())
+                    W.Write(Part.Value)
+                End Using
+            Next
+        End Using
+        On_Dialog(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic),
+            Sub(D)
+                Dim Owner = D.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(D)
+                Dim Field = Function(N As String) GetType(FileDialog).GetField(N, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Owner)
+                CType(Field("fileNameComboBox"), ComboBox).Text = Name
+                CType(Field("openSaveButton"), System.Windows.Forms.Button).PerformClick()
+            End Sub)
+    End Sub
+
     Private Shared Function Count(ByVal SQL As String) As Integer
         Return CInt(Val(Public_Data.Data_Find_Data_PR(SQL, Nothing)))
     End Function
@@ -55,6 +82,7 @@ Public Class Invoice_Tests
         Add_Line(F, 2, 2, 0)
         Assert.Equal(2, F.MSH.RowCount)
         ' 3 x 1000 - 200 = 2800 with VAT 280, and 2 x 500 = 1000 with VAT 100.
+        Assert.Equal(200.0, F.SUM_Dis.Val_Value)
         Assert.Equal(3800.0, F.SUM_AfterDis.Val_Value)
         Assert.Equal(380.0, F.SUM_TaxA.Val_Value)
         Assert.Equal(4180.0, F.SUM_End.Val_Value)
@@ -72,6 +100,53 @@ Public Class Invoice_Tests
         Assert.Equal(4180.0, G.SUM_End.Val_Value)
         G.CmdExit.PerformClick()
         Pump()
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM W_Faktor_Items_TMP"))
+        Dim H As New Form_W_Faktor
+        H.Show()
+        Pump()
+        Assert.Equal("2", H.SN_Factor.Value.ToString())
+    End Sub
+
+    <Fact>
+    Public Sub An_invoice_is_edited_and_saved_again()
+        Add_Product(1, 1000)
+        Add_Product(2, 500)
+        Dim F As New Form_W_Faktor
+        F.Show()
+        Pump()
+        Add_Line(F, 1, 3, 200)
+        Add_Line(F, 2, 2, 0)
+        F.CmdSave.PerformClick()
+        Pump()
+
+        Dim G As New Form_W_Faktor(1)
+        G.Show()
+        Pump()
+        G.TabControl1.SelectedTab = G.TabPage3
+        ' The line of product 2 gets 4 pieces and an other tax of 5%; the line of product 1 goes.
+        Go_To(G.MSH, New W_Faktor_Items().Code_Product.Caption, 2)
+        On_Dialog(Of Form_W_Faktoritems)(
+            Sub(I)
+                Assert.Equal(2.0, I.Num_Factor.Val_Value)
+                I.Num_Factor.Value = 4
+                I.Tax_Rate_Other1.Value = 5
+                Assert.Equal(100.0, I.Tax_Price_Other1.Val_Value)
+                Assert.Equal(0.0, I.Tax_Price_Other2.Val_Value)
+                I.CmdSave.PerformClick()
+            End Sub)
+        G.TMI_Edit.PerformClick()
+        Pump()
+        Go_To(G.MSH, New W_Faktor_Items().Code_Product.Caption, 1)
+        G.TMI_Delete.PerformClick()
+        Pump()
+        ' 4 x 500 = 2000, VAT 200, other tax 100.
+        Assert.Equal(2300.0, G.SUM_End.Val_Value)
+        G.CmdSave.PerformClick()
+        Pump()
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM W_Faktor"))
+        Assert.Equal(2300, Count("SELECT SUM_End FROM W_Faktor"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM W_Faktor_Items WHERE Code_W_Faktor = 1 AND Num_Factor = 4"))
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM W_Faktor_Items"))
         Assert.Equal(0, Count("SELECT COUNT(*) FROM W_Faktor_Items_TMP"))
     End Sub
 
@@ -128,5 +203,84 @@ Public Class Invoice_Tests
         Dim Rows = CType(List.MSH.DataSource, DataTable)
         Dim Stock = New P_Product().GET_P_Inventory.Caption
         Assert.Equal({5, 4}, Rows.Select("", "[" & Rows.Columns(0).ColumnName & "]").Select(Function(R) CInt(R(Stock))))
+    End Sub
+
+    <Fact>
+    Public Sub The_invoice_type_pattern_buyer_and_payment_rules()
+        Add_Product(1, 1000)
+        Dim C As New S_Customer
+        C.CustomerType.Value = 1
+        C.CustomerName.Value = "Co"
+        C.NationalCode.Value = "10101010101"
+        C.Code_Store.Value = 1
+        C.Status.Value = 1
+        Assert.True(Public_Data.Data_Set(C, 0))
+        Dim F As New Form_W_Faktor
+        F.Show()
+        Pump()
+        ' No buyer: two patterns, cash only, no buyer picker.
+        Assert.Equal({2, 1}, {F.Olgo.Items.Count, F.PaymentType.Items.Count})
+        Assert.False(F.Code_S_Customer.Visible)
+        F.FaktorType.SelectedIndex = 0
+        Assert.Equal({6, 3}, {F.Olgo.Items.Count, F.PaymentType.Items.Count})
+        Assert.True(F.Code_S_Customer.Visible AndAlso F.Code_S_Customer.IS_Validate)
+        ' The buyer picker fills the buyer; a legal person needs an economic number and shows the branch.
+        F.Code_S_Customer.Value = 1
+        Assert.Equal({"Co", "10101010101"}, {F.CustomerName.Value, F.NationalCode.Value})
+        Assert.Equal(1, F.CustomerType.SelectedIndex)
+        Assert.True(F.EconomicalNumber.IS_Validate AndAlso F.Shobe_CS.Visible)
+        ' An air ticket needs the flight type and the national id; a foreign flight the passport.
+        F.Olgo.SelectedIndex = 4
+        Assert.True(F.ParvazType.Visible AndAlso F.ParvazType.IS_Validate AndAlso F.NationalCode.IS_Validate)
+        F.ParvazType.SelectedIndex = 1
+        Assert.True(F.Passport.IS_Validate)
+
+        Add_Line(F, 1, 10, 0)
+        F.TabControl1.SelectedTab = F.TabPage2
+        ' Cash: the cash amount is locked at the total (10000 + VAT 1000).
+        Assert.Equal({11000.0, 0.0}, {F.SUM_Naghd.Val_Value, F.SUM_Nesie.Val_Value})
+        Assert.False(F.SUM_Naghd.Enabled)
+        ' Cash and credit: the cash amount is typed; the credit is the rest before taxes.
+        F.PaymentType.SelectedIndex = 2
+        Assert.True(F.SUM_Naghd.Enabled)
+        F.SUM_Naghd.Value = 4000
+        Assert.Equal(6000.0, F.SUM_Nesie.Val_Value)
+        Assert.Equal(4000, Count("SELECT Price_Naghd FROM W_Faktor_Items_TMP"))
+        Assert.Equal(363, Count("SELECT Price_Naghd_Tax FROM W_Faktor_Items_TMP"))
+        ' Credit: no cash.
+        F.PaymentType.SelectedIndex = 1
+        Assert.False(F.SUM_Naghd.Visible)
+        Assert.Equal(10000.0, F.SUM_Nesie.Val_Value)
+        F.CmdSave.PerformClick()
+        Pump()
+        Assert.Equal(10000, Count("SELECT SUM_Nesie FROM W_Faktor WHERE PaymentType = 1 AND ISNULL(SUM_Naghd, 0) = 0"))
+    End Sub
+
+    <Fact>
+    Public Sub Items_are_imported_from_a_spreadsheet()
+        Add_Product(1, 1000, "6260001")
+        Add_Product(2, 500, "6260002")
+        Dim R As New Form_W_Input
+        R.Show()
+        Pump()
+        R.TabControl1.SelectedTab = R.TabPage3
+        ' Barcode and quantity; a barcode of no product is left out.
+        Choose_Sheet({"6260002", 3}, {"6260001", 2}, {"999", 1})
+        R.CMD_Import_Excel.PerformClick()
+        Pump()
+        Assert.Equal(2, R.MSH.RowCount)
+        Assert.Equal(5, Count("SELECT SUM(Num_Factor) FROM W_Input_Items_TMP"))
+
+        Dim F As New Form_W_Faktor
+        F.Show()
+        Pump()
+        F.TabControl1.SelectedTab = F.TabPage3
+        ' Product, quantity, unit, price, discount, tax rate, cash.
+        Choose_Sheet({1, 3, 1, 1000, 100, 10, 0}, {2, 2, 1, 500, 0, 10, 0})
+        F.CMD_Import_Excel.PerformClick()
+        Pump()
+        Assert.Equal(2, F.MSH.RowCount)
+        ' The sheet's discount is per piece: 3 x (1000 - 100) + 2 x 500 = 3700, VAT 370.
+        Assert.Equal({300.0, 3700.0, 370.0, 4070.0}, {F.SUM_Dis.Val_Value, F.SUM_AfterDis.Val_Value, F.SUM_TaxA.Val_Value, F.SUM_End.Val_Value})
     End Sub
 End Class

@@ -71,7 +71,10 @@ Public MustInherit Class Program_Test
 
     ''' <summary>The next modal form of type T that shows is handed to Act, which fills it and closes it.</summary>
     Protected Sub On_Dialog(Of T As System.Windows.Forms.Form)(ByVal Act As Action(Of T))
-        Dialogs.Add(New KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form))(GetType(T), Sub(F) Act(DirectCast(F, T))))
+        On_Dialog(GetType(T), Sub(F) Act(DirectCast(F, T)))
+    End Sub
+    Protected Sub On_Dialog(ByVal Kind As Type, ByVal Act As Action(Of System.Windows.Forms.Form))
+        Dialogs.Add(New KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form))(Kind, Act))
     End Sub
 
     Private Sub Watcher_Tick(sender As Object, e As EventArgs) Handles Watcher.Tick
