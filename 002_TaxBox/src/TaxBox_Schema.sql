@@ -297,7 +297,7 @@ CREATE TABLE W_Faktor (
     SUM_Nesie MONEY NULL,
     Send_Serial VARCHAR(25) NULL,
     Send_Peygiry VARCHAR(30) NULL,
-    Send_Status TINYINT NULL CONSTRAINT DF_W_Faktor_Send_Status DEFAULT (0),
+    Send_Status TINYINT NOT NULL CONSTRAINT DF_W_Faktor_Send_Status DEFAULT (0),
     Status TINYINT NOT NULL CONSTRAINT DF_W_Faktor_Status DEFAULT (1),
     Date_Create DATETIME NULL,
     Date_Update DATETIME NULL,
