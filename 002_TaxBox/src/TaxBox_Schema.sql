@@ -187,7 +187,7 @@ GO
 CREATE TABLE W_Provider (
     Code_Provider INT IDENTITY(1,1) NOT NULL CONSTRAINT PK_W_Provider PRIMARY KEY,
     Name_Provider NVARCHAR(100) NOT NULL,
-    CustomerType TINYINT NULL,
+    CustomerType INT NULL,
     PostalCode VARCHAR(12) NULL,
     NationalCode VARCHAR(10) NULL,
     Shobe_CS VARCHAR(10) NULL,

@@ -36,6 +36,19 @@ Namespace Tools
             ResumeLayout(False)
         End Sub
 
+        ''' <summary>
+        ''' The designers lay the forms out for B Traffic; where it is missing the form keeps that
+        ''' layout in the font it has (taken as the design's), instead of shrinking it to that font.
+        ''' </summary>
+        Public Shadows Property AutoScaleDimensions As SizeF
+            Get
+                Return MyBase.AutoScaleDimensions
+            End Get
+            Set(value As SizeF)
+                MyBase.AutoScaleDimensions = CurrentAutoScaleDimensions
+            End Set
+        End Property
+
         ''' <summary>False puts the button bar at the top of the form.</summary>
         Public Property IS_GP_Bottom As Boolean
             Get
