@@ -27,7 +27,7 @@ Partial Class Form_Import_Customer
         Me.TabPage3 = New System.Windows.Forms.TabPage()
         Me.GroupBox3 = New ERP.Tools.GroupBox()
         Me.Label1 = New ERP.Tools.Label()
-        Me.CMD_Import_Excel_C = New System.Windows.Forms.Button()
+        Me.CMD_Import_Excel_C = New TaxBox.Button()
         Me.MSH = New UC_Grid()
         Me.CMS_MSH = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.TMI_Edit = New System.Windows.Forms.ToolStripMenuItem()

@@ -59,8 +59,8 @@ Public Class S_Customer
         Return sql
     End Function
     ''' <summary>
-    ''' Rows with a code of 0 or below are skipped, as are codes already present as Code_Customer in
-    ''' S_Customer. A non-numeric code makes the CAST, and so the whole insert, fail. Distinct drops
+    ''' Rows with a code of 0 or below are skipped, as are codes already imported (Code_SF in
+    ''' S_Customer). A non-numeric code makes the CAST, and so the whole insert, fail. Distinct drops
     ''' only fully identical rows, so two rows with the same code that differ elsewhere are both
     ''' inserted.
     ''' </summary>
@@ -84,7 +84,7 @@ Public Class S_Customer
       ,1 as {Code_User.DB_Name}
       ,Getdate() as {Date_Update.DB_Name}
       ,'Convert' as {Save_Setting.DB_Name}
-      FROM {Table_N} Where CAST(Code_Customer as bigint)  > 0 AND CAST(Code_Customer as bigint) Not in(Select {Code_Customer.DB_Name} From {Z_Name_Table})
+      FROM {Table_N} Where CAST(Code_Customer as bigint)  > 0 AND CAST(Code_Customer as bigint) Not in(Select ISNULL({Code_SF.DB_Name},0) From {Z_Name_Table})
     "
     End Function
 End Class

@@ -19,6 +19,14 @@ Public MustInherit Class Program_Test
     ''' <summary>How the next message boxes are answered: True presses the accept button (Yes or OK).</summary>
     Protected Answer As Boolean = True
     Private WithEvents Watcher As New Timer With {.Interval = 50, .Enabled = True}
+    ''' <summary>The file that the next file dialog opens (its name typed in, Open pressed).</summary>
+    Protected Open_File As String
+    Private ReadOnly On_Show As New List(Of KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form)))
+
+    ''' <summary>Runs Action once on the next form of type T that shows (a dialog the program opens).</summary>
+    Protected Sub When_Shown(Of T As System.Windows.Forms.Form)(ByVal Action As Action(Of T))
+        On_Show.Add(New KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form))(GetType(T), Sub(F) Action(DirectCast(F, T))))
+    End Sub
 
     Protected Sub New(Optional ByVal Sign_In As Boolean = True)
         If Template Is Nothing Then Template = Make_Template()
@@ -74,6 +82,13 @@ Public MustInherit Class Program_Test
                 Messages.Add(String.Join(" ", F.Controls.OfType(Of System.Windows.Forms.Label)().Select(Function(L) L.Text)))
                 Dim B As IButtonControl = If(Answer OrElse F.CancelButton Is Nothing, F.AcceptButton, F.CancelButton)
                 B.PerformClick()
+            ElseIf F.GetType().Name = "DialogForm" AndAlso F.Visible AndAlso Open_File IsNot Nothing Then
+                F.Controls.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) AndAlso C.DropDownStyle = ComboBoxStyle.DropDown).Text = Open_File
+                Open_File = Nothing
+                F.AcceptButton.PerformClick()
+            ElseIf F.Visible Then
+                Dim H = On_Show.FirstOrDefault(Function(X) X.Key.IsInstanceOfType(F))
+                If H.Key IsNot Nothing Then On_Show.Remove(H) : H.Value.Invoke(F)
             End If
         Next
     End Sub
