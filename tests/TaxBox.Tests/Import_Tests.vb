@@ -28,7 +28,7 @@ Public Class Import_Tests
     Private Function Import(Form As ERP.Tools.Form_Save, Button As Button, Grid As ERP.Tools.UC_Grid, File_Name As String) As Integer
         Form.Show()
         Pump()
-        Open_File = File_Name
+        On_File_Dialog(File_Name)
         Button.PerformClick()
         Pump()
         Dim Rows As Integer = Grid.RowCount
@@ -129,7 +129,7 @@ Public Class Import_Tests
         Link_Sarresid()
         Dim L As Form_List = List(Table_Type.Sarresid_Sarfasl)
         Assert.Equal(1, L.MSH.RowCount)
-        When_Shown(Of Form_S_Customer)(Sub(F)
+        On_Dialog(Of Form_S_Customer)(Sub(F)
                                            Assert.Equal("علی رضایی", F.CustomerName.Value)
                                            F.CmdSave.PerformClick()
                                        End Sub)
@@ -157,7 +157,7 @@ Public Class Import_Tests
         Assert.Equal(1, List(Table_Type.Sarresid_Khadamat).MSH.RowCount)
         Dim L As Form_List = List(Table_Type.Sarresid_Faktor)
         Assert.Equal(1, L.MSH.RowCount)
-        When_Shown(Of Form_W_Faktor)(Sub(F)
+        On_Dialog(Of Form_W_Faktor)(Sub(F)
                                          Pump()
                                          Assert.Equal(2, F.MSH.RowCount)
                                          F.CmdSave.PerformClick()

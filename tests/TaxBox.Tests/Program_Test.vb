@@ -19,14 +19,7 @@ Public MustInherit Class Program_Test
     ''' <summary>How the next message boxes are answered: True presses the accept button (Yes or OK).</summary>
     Protected Answer As Boolean = True
     Private WithEvents Watcher As New Timer With {.Interval = 50, .Enabled = True}
-    ''' <summary>The file that the next file dialog opens (its name typed in, Open pressed).</summary>
-    Protected Open_File As String
-    Private ReadOnly On_Show As New List(Of KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form)))
-
-    ''' <summary>Runs Action once on the next form of type T that shows (a dialog the program opens).</summary>
-    Protected Sub When_Shown(Of T As System.Windows.Forms.Form)(ByVal Action As Action(Of T))
-        On_Show.Add(New KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form))(GetType(T), Sub(F) Action(DirectCast(F, T))))
-    End Sub
+    Private ReadOnly Dialogs As New List(Of KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form)))
 
     Protected Sub New(Optional ByVal Sign_In As Boolean = True)
         If Template Is Nothing Then Template = Make_Template()
@@ -76,19 +69,34 @@ Public MustInherit Class Program_Test
         Loop While Now < Until
     End Sub
 
+    ''' <summary>The next modal form of type T that shows is handed to Act, which fills it and closes it.</summary>
+    Protected Sub On_Dialog(Of T As System.Windows.Forms.Form)(ByVal Act As Action(Of T))
+        On_Dialog(GetType(T), Sub(F) Act(DirectCast(F, T)))
+    End Sub
+    Protected Sub On_Dialog(ByVal Kind As Type, ByVal Act As Action(Of System.Windows.Forms.Form))
+        Dialogs.Add(New KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form))(Kind, Act))
+    End Sub
+
+    ''' <summary>The next file dialog opens File_Name (typed into its name box, Open pressed).</summary>
+    Protected Sub On_File_Dialog(ByVal File_Name As String)
+        On_Dialog(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic),
+                  Sub(F)
+                      F.Controls.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) AndAlso C.DropDownStyle = ComboBoxStyle.DropDown).Text = File_Name
+                      F.AcceptButton.PerformClick()
+                  End Sub)
+    End Sub
+
     Private Sub Watcher_Tick(sender As Object, e As EventArgs) Handles Watcher.Tick
         For Each F As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+            If Dialogs.Count > 0 AndAlso F.Modal AndAlso F.Visible AndAlso F.GetType() Is Dialogs(0).Key Then
+                Dim Act = Dialogs(0).Value
+                Dialogs.RemoveAt(0)
+                Act(F)
+            End If
             If F.GetType().Name = "Form_Msg" AndAlso F.Visible Then
                 Messages.Add(String.Join(" ", F.Controls.OfType(Of System.Windows.Forms.Label)().Select(Function(L) L.Text)))
                 Dim B As IButtonControl = If(Answer OrElse F.CancelButton Is Nothing, F.AcceptButton, F.CancelButton)
                 B.PerformClick()
-            ElseIf F.GetType().Name = "DialogForm" AndAlso F.Visible AndAlso Open_File IsNot Nothing Then
-                F.Controls.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) AndAlso C.DropDownStyle = ComboBoxStyle.DropDown).Text = Open_File
-                Open_File = Nothing
-                F.AcceptButton.PerformClick()
-            ElseIf F.Visible Then
-                Dim H = On_Show.FirstOrDefault(Function(X) X.Key.IsInstanceOfType(F))
-                If H.Key IsNot Nothing Then On_Show.Remove(H) : H.Value.Invoke(F)
             End If
         Next
     End Sub
