@@ -205,7 +205,7 @@ Public Class Form_RPT_List
             Filter_SQL = SQL_Formula
         Else
             Report_Caption = "گزارش " & mA.Z_Caption & " فروش نرفته"
-            Filter_SQL = SQL_Formula & " AND Code_Product Not in(Select Code_Product From SH_Order_Items)"
+            Filter_SQL = SQL_Formula & " AND Code_Product Not in(Select Code_Product From W_Faktor_Items)"
         End If
         Public_SMA.SMA_Classes(MSH, mA, Filter_SQL, Nothing, False, Nothing)
     End Sub

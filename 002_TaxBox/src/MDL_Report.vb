@@ -25,20 +25,26 @@ Module MDL_Report
     End Sub
     ''' <summary>
     ''' The data a report prints: the list of the table type, narrowed to one record by Code_Data
-    ''' or by Filter_SQL (" AND ..."), as the one table of a DataSet named Report_Type.
+    ''' or by Filter_SQL (" AND ..."), as a table named Report_Type. An invoice's detail report
+    ''' (W_Faktor_Detail, its lines) has the invoice itself, by the same filter, before them.
     ''' </summary>
     Private Function WE_Reprot_Load(Noe_Table As TaxBox.Z_Models.MVC_Classes.Table_Type, Code_Data As Long, Filter_SQL As String, xPA As ERP.Data.Data_ParametrCollection, Report_Type As String, IS_Multi_Select As Boolean) As DataSet
+        Dim DS As New DataSet
+        If Noe_Table = EMVC.Table_Type.W_Faktor_Detail Then DS.Tables.Add(Report_List(New TaxBox.Z_Models.W_Faktor, Filter_SQL, Nothing, "W_Faktor", False))
         Dim xCls As TaxBox.Z_Models.MVC_Classes = Load_Class(Noe_Table)
-        Dim DT As New DataTable(Report_Type)
         If xPA Is Nothing Then xPA = New ERP.Data.Data_ParametrCollection
         If Code_Data <> 0 Then
             Filter_SQL &= " AND " & xCls.Z_Name_PK & " = " & EMVC.Code_Param
             xCls.Add_Code_Param(xPA, Code_Data)
         End If
-        Public_Data.Data_List(xCls, DT, Filter_SQL, xPA, Nothing, Nothing, Nothing, IS_Multi_Select)
-        Dim DS As New DataSet
-        DS.Tables.Add(DT)
+        DS.Tables.Add(Report_List(xCls, Filter_SQL, xPA, Report_Type, IS_Multi_Select))
         Return DS
+    End Function
+    Private Function Report_List(xCls As TaxBox.Z_Models.MVC_Classes, Filter_SQL As String, xPA As ERP.Data.Data_ParametrCollection, Name As String, IS_Multi_Select As Boolean) As DataTable
+        Dim DT As New DataTable
+        Public_Data.Data_List(xCls, DT, Filter_SQL, xPA, Nothing, Nothing, Nothing, IS_Multi_Select)
+        DT.TableName = Name
+        Return DT
     End Function
     Public Sub Report_ALL_Form(Rpt_Dataset As DataSet, Report_Type As String, Report_Caption As String)
         ' Templates come from the Report folder beside the executable, not the working directory.

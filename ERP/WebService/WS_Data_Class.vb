@@ -33,6 +33,21 @@ Namespace WebService
             db_Password = Setting(B, "Password", "PWD")
         End Sub
 
+        ''' <summary>Writes these settings back to the config file's "WS_Data" connection string, when it has one.</summary>
+        Public Sub Save()
+            Dim Cfg As System.Configuration.Configuration = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
+            Dim CS As ConnectionStringSettings = Cfg.ConnectionStrings.ConnectionStrings("WS_Data")
+            If CS Is Nothing Then Exit Sub
+            Dim B As New DbConnectionStringBuilder With {.ConnectionString = CS.ConnectionString}
+            B("Data Source") = db_ServerName
+            B("Initial Catalog") = db_Name
+            B("User ID") = db_UserName
+            B("Password") = db_Password
+            CS.ConnectionString = B.ConnectionString
+            Cfg.Save()
+            ConfigurationManager.RefreshSection("connectionStrings")
+        End Sub
+
         Private Shared Function Setting(ByVal B As DbConnectionStringBuilder, ByVal ParamArray Keys() As String) As String
             Dim V As Object = Nothing
             For Each K As String In Keys
@@ -50,6 +65,8 @@ Namespace WebService
     Public Class WS_Data_Class
 
         Public E_Data As New WS_Data_Setting
+        ''' <summary>The data service whose WS_Check_First ran last: the connection dialogs edit its E_Data.</summary>
+        Friend Shared Last_Checked As WS_Data_Class
 
 #Region "Connection"
 
@@ -117,6 +134,7 @@ Namespace WebService
         ''' the server's version.
         ''' </summary>
         Public Function WS_Check_First(ByVal Z_DataName As String, ByRef MyVersion As String) As Integer
+            Last_Checked = Me
             If String.IsNullOrEmpty(E_Data.db_Provider) OrElse String.IsNullOrEmpty(E_Data.db_ServerName) OrElse String.IsNullOrEmpty(E_Data.db_Name) Then Return -1
             Try
                 Using Cn As DbConnection = Connect()
@@ -136,17 +154,31 @@ Namespace WebService
             End Try
         End Function
 
-        ''' <summary>Attaches the database file at Path under NameDB and makes it E_Data's database.</summary>
+        ''' <summary>
+        ''' Attaches the database file at Path under NameDB, or restores it there when Path is a
+        ''' backup (.bak, or the .zip that WS_BackUp_Data makes), and makes it E_Data's database.
+        ''' </summary>
         Public Function WS_AttachDatabase(ByVal Path As String, ByVal NameDB As String) As Boolean
+            Dim Bak As String = Nothing
             Try
-                Using Cn As DbConnection = Connect("master"),
-                      Cmd As DbCommand = Command(Cn, "CREATE DATABASE [" & NameDB.Replace("]", "]]") & "] ON (FILENAME = N'" & Path.Replace("'", "''") & "') FOR ATTACH", Nothing)
+                If Path.EndsWith(".zip", StringComparison.OrdinalIgnoreCase) Then
+                    Bak = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".bak")
+                    Using Zip As ZipArchive = ZipFile.OpenRead(Path)
+                        Zip.Entries(0).ExtractToFile(Bak)
+                    End Using
+                    Path = Bak
+                End If
+                Dim SQL As String = "CREATE DATABASE [" & NameDB.Replace("]", "]]") & "] ON (FILENAME = N'" & Path.Replace("'", "''") & "') FOR ATTACH"
+                If Path.EndsWith(".bak", StringComparison.OrdinalIgnoreCase) Then SQL = "RESTORE DATABASE [" & NameDB.Replace("]", "]]") & "] FROM DISK = N'" & Path.Replace("'", "''") & "'"
+                Using Cn As DbConnection = Connect("master"), Cmd As DbCommand = Command(Cn, SQL, Nothing)
                     Cmd.ExecuteNonQuery()
                 End Using
                 E_Data.db_Name = NameDB
                 Return True
-            Catch ex As DbException
+            Catch ex As Exception When TypeOf ex Is DbException OrElse TypeOf ex Is IOException OrElse TypeOf ex Is InvalidDataException
                 Return False
+            Finally
+                If Bak IsNot Nothing AndAlso File.Exists(Bak) Then File.Delete(Bak)
             End Try
         End Function
 

@@ -3,7 +3,7 @@
 ' databases of that folder are attached when a three-part name reaches them. This class runs a
 ' T-SQL batch statement by statement: queries and DML through the Translator, and itself the
 ' statements SQLite lacks (IF, BEGIN..END, EXEC, DECLARE/SET, ALTER TABLE .. ALTER COLUMN / ADD
-' CONSTRAINT, ALTER VIEW, TRUNCATE, DBCC CHECKIDENT, user functions and procedures, CREATE/BACKUP
+' CONSTRAINT, ALTER VIEW, TRUNCATE, DBCC CHECKIDENT, user functions and procedures, CREATE/BACKUP/RESTORE
 ' DATABASE, USE).
 
 Friend Class RoutineParam
@@ -41,11 +41,11 @@ Friend Class Session
     Public RowCount As Long
 
     Private Shared ReadOnly Starts As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
-        "INSERT", "CREATE", "TRUNCATE", "IF", "EXEC", "EXECUTE", "DECLARE", "DBCC", "BACKUP", "PRINT", "BEGIN", "RETURN",
+        "INSERT", "CREATE", "TRUNCATE", "IF", "EXEC", "EXECUTE", "DECLARE", "DBCC", "BACKUP", "RESTORE", "PRINT", "BEGIN", "RETURN",
         "USE", "WHILE", "COMMIT", "ROLLBACK", "GO", "ELSE"}
     Private Shared ReadOnly CondStops As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "BEGIN", "SELECT", "INSERT", "UPDATE", "DELETE", "CREATE", "ALTER", "DROP", "TRUNCATE", "EXEC", "EXECUTE", "DECLARE",
-        "SET", "PRINT", "RETURN", "IF", "DBCC", "BACKUP", "USE", "WITH"}
+        "SET", "PRINT", "RETURN", "IF", "DBCC", "BACKUP", "RESTORE", "USE", "WITH"}
 
     Public Sub New(folder As String, db As String)
         Me.Folder = folder
@@ -385,6 +385,7 @@ Friend Class Session
                 Dim k As Integer = 1
                 Open(ReadName(st, k))
             Case "BACKUP" : Backup(st)
+            Case "RESTORE" : Restore(st)
             Case "BEGIN" : Tran("BEGIN")
             Case "COMMIT" : Tran("COMMIT")
             Case "ROLLBACK" : Tran("ROLLBACK")
@@ -631,6 +632,15 @@ Friend Class Session
         If Not nm.Equals(Db, StringComparison.OrdinalIgnoreCase) Then Attach(nm)
         If IO.File.Exists(target) Then IO.File.Delete(target)
         Exec("VACUUM " & If(nm.Equals(Db, StringComparison.OrdinalIgnoreCase), "", QuoteName(nm) & " ") & "INTO @p0", target)
+    End Sub
+
+    ''' <summary>RESTORE DATABASE nm FROM DISK = N'file' [WITH REPLACE]: the backup (a database file) becomes nm.</summary>
+    Private Sub Restore(st As List(Of Tok))
+        Dim nm As String = st(2).Text
+        Dim source As String = st(st.FindIndex(Function(x) x.IsWord("DISK")) + 2).Text
+        If Not IO.File.Exists(source) Then Throw Errors.Make(3201, "Cannot open backup device '" & source & "'. Operating system error 2(The system cannot find the file specified.).")
+        If IO.File.Exists(FileOf(nm)) AndAlso Not st.Any(Function(x) x.IsWord("REPLACE")) Then Throw Errors.Make(3154, "The backup set holds a backup of a database other than the existing '" & nm & "' database.")
+        IO.File.Copy(source, FileOf(nm), True)
     End Sub
 
 #End Region
