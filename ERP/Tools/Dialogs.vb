@@ -22,11 +22,15 @@ Namespace Tools
             If Rpt_Dataset IsNot Nothing Then
                 For Each T As DataTable In Rpt_Dataset.Tables
                     Dim Page As New TabPage(T.TableName)
-                    Page.Controls.Add(New DataGridView With {.Dock = DockStyle.Fill, .DataSource = T, .ReadOnly = True})
+                    Page.Controls.Add(New DataGridView With {.Dock = DockStyle.Fill, .DataSource = T, .ReadOnly = True, .AllowUserToAddRows = False})
                     Tabs.TabPages.Add(Page)
                 Next
             End If
             Controls.Add(Tabs)
+            Controls.Add(New System.Windows.Forms.Label With {.Text = Report_Caption, .Dock = DockStyle.Top, .Height = 30, .Font = New Font(Font.FontFamily, 12, FontStyle.Bold)})
+            Dim Close_Button As New System.Windows.Forms.Button With {.Text = "بستن", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.Cancel}
+            Controls.Add(Close_Button)
+            CancelButton = Close_Button
         End Sub
 
     End Class
@@ -89,14 +93,16 @@ Namespace Tools
         Private Function Card_Line(ByVal R As DataRow, ByVal Item As XElement, ByVal Part As String, ByVal Size As Single, ByVal Fore As Color) As System.Windows.Forms.Label
             Dim Column As String = CStr(Item.Attribute(Part))
             Dim V As Object = If(Column Is Nothing, Nothing, R(Column))
-            Return New System.Windows.Forms.Label With {.Text = If(TypeOf V Is Decimal OrElse TypeOf V Is Double, CDbl(V).ToString("#,0"), CStr(If(IsDBNull(V), "", V))),
+            Return New System.Windows.Forms.Label With {.Text = If(IsNumeric(V) AndAlso Not TypeOf V Is String, CDbl(V).ToString("#,0"), CStr(If(IsDBNull(V), "", V))),
                 .AutoSize = True, .Font = New Font(Font.FontFamily, Size), .ForeColor = Fore}
         End Function
 
+        ''' <summary>The view fills the form above its button bar; the form fills its tab, as the report forms do.</summary>
         Private Sub Add_View(ByVal C As Control)
-            C.Dock = DockStyle.Fill
+            C.Bounds = New Rectangle(3, 3, ClientSize.Width - 6, GroupBox1.Top - 6)
+            C.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
             Controls.Add(C)
-            C.BringToFront()
+            WindowState = FormWindowState.Maximized
         End Sub
 
     End Class
@@ -175,7 +181,7 @@ Namespace Tools
         Inherits System.Windows.Forms.Form
 
         Public ReadOnly File_Path, db_Name As New TextBox
-        Private WithEvents cmdFile As New System.Windows.Forms.Button With {.Text = "..."}
+        Private WithEvents cmdFile As New System.Windows.Forms.Button With {.Text = "...", .Padding = Padding.Empty}
 
         Public Sub New(ByVal Data_Name As String, ByRef Path As String, ByRef NameDB As String)
             Dialog_Layout(Me, String.Format("بانک اطلاعاتی {0} پیدا نشد: فایل آن یا پشتیبان آن را انتخاب کنید.", Data_Name), 2)
