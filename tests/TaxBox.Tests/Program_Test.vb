@@ -77,6 +77,15 @@ Public MustInherit Class Program_Test
         Dialogs.Add(New KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form))(Kind, Act))
     End Sub
 
+    ''' <summary>The next file dialog opens File_Name (typed into its name box, Open pressed).</summary>
+    Protected Sub On_File_Dialog(ByVal File_Name As String)
+        On_Dialog(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic),
+                  Sub(F)
+                      F.Controls.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) AndAlso C.DropDownStyle = ComboBoxStyle.DropDown).Text = File_Name
+                      F.AcceptButton.PerformClick()
+                  End Sub)
+    End Sub
+
     Private Sub Watcher_Tick(sender As Object, e As EventArgs) Handles Watcher.Tick
         For Each F As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
             If Dialogs.Count > 0 AndAlso F.Modal AndAlso F.Visible AndAlso F.GetType() Is Dialogs(0).Key Then
