@@ -124,6 +124,18 @@ Public Class Import_Tests
         Pump()
     End Sub
 
+    ''' <summary>Upgrade step .045 re-points the views of every store that names a Sarresid database.</summary>
+    <Fact>
+    Public Sub The_upgrade_links_the_views_again()
+        Link_Sarresid()
+        For Each V In {"V_Sarrsid_Faktor", "V_Sarrsid_FaktorItems", "V_Sarrsid_Khadamat", "V_Sarrsid_KhadamatItems", "V_Sarresid_Sarfasl"}
+            Assert.True(Public_Data.Data_Data_PR("ALTER VIEW " & V & " AS SELECT 1 AS F WHERE 1 = 0"))
+        Next
+        Assert.Equal(0, List(Table_Type.Sarresid_Faktor).MSH.RowCount)
+        Assert.True(TaxBox.Public_Update.Public_Update_Master("1.2024.01.039"))
+        Assert.Equal(1, List(Table_Type.Sarresid_Faktor).MSH.RowCount)
+    End Sub
+
     <Fact>
     Public Sub A_Sarresid_account_becomes_a_customer()
         Link_Sarresid()
