@@ -176,7 +176,13 @@ Namespace Tools
             End Get
         End Property
 
+        ''' <summary>Focuses the editor, first bringing forward the tab pages that hold the control.</summary>
         Public Shadows Function Focus() As Boolean
+            Dim P As Control = Me
+            Do While P IsNot Nothing
+                If TypeOf P Is TabPage AndAlso TypeOf P.Parent Is TabControl Then CType(P.Parent, TabControl).SelectedTab = CType(P, TabPage)
+                P = P.Parent
+            Loop
             If Editor IsNot Nothing AndAlso Editor.CanFocus Then Return Editor.Focus()
             Return MyBase.Focus()
         End Function

@@ -141,9 +141,12 @@ Public Class Form_Tests
         Dim Product = Save(New Form_P_Product, Sub(F)
                                                    F.Name_Product.Value = "ماست" : F.Code_P_Category.Value = 0
                                                End Sub)
-        Assert.True(City.Visible AndAlso Product.Visible)
+        ' A field on another tab page brings its page forward, so its balloon shows.
+        Dim Store = Save(New Form_S_Store, Sub(F) F.Name_Store.Value = "شعبه ۲")
+        Assert.True(City.Visible AndAlso Product.Visible AndAlso Store.TaxID.Visible)
         Assert.Equal(1, Count("S_City"))
         Assert.Equal(0, Count("P_Product"))
+        Assert.Equal(1, Count("S_Store"))
     End Sub
 
     ''' <summary>Saves user Code (0 for a new one); Pass Nothing keeps the password, Rights Nothing the ticks shown.</summary>
