@@ -313,7 +313,7 @@ Public Class Form_Tests
             Assert.True(Public_Data.Data_Set(F))
         Next
         Dim L = Opened(New Form_List(Table_Type.MT_S_Faktor))
-        For Each Row In {0, 1}
+        For I = 1 To 2
             L.MSH.CurrentRowIndex = 0
             L.cmdDelete.PerformClick()
         Next
