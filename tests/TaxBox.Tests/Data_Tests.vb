@@ -129,18 +129,8 @@ Public Class Data_Tests
 
     <Fact>
     Public Sub The_first_start_upgrades_the_shipped_schema_and_the_next_runs_no_step()
-        ' A database made from the schema alone, as start.sh makes it.
         Dim Data_Folder As String = Path.Combine(Folder, "new")
-        Directory.CreateDirectory(Data_Folder)
-        Using Cn As New SqlServer.SqlServerConnection("Data Source=" & Data_Folder)
-            Cn.Open()
-            Using Cmd = Cn.CreateCommand()
-                Cmd.CommandText = "CREATE DATABASE TaxBox"
-                Cmd.ExecuteNonQuery()
-            End Using
-            Cn.ChangeDatabase("TaxBox")
-            SqlServer.SqlCmd.RunScript(Cn, Path.Combine(Path.GetDirectoryName(GetType(Data_Tests).Assembly.Location), "TaxBox_Schema.sql"))
-        End Using
+        Make_Schema_Database(Data_Folder)
         Public_Data.WS_Data.E_Data.db_ServerName = Data_Folder
 
         Assert.True(Public_Data.Data_Check_Version("1.2026.1.45"))

@@ -42,9 +42,8 @@ Public MustInherit Class Program_Test
         End With
     End Sub
 
-    ''' <summary>The schema, upgraded once per run to the program's version, as the first start does.</summary>
-    Private Shared Function Make_Template() As String
-        Dim Data_Folder As String = Path.Combine(Path.GetTempPath(), "taxbox-template-" & Guid.NewGuid().ToString("N"))
+    ''' <summary>A database TaxBox in Data_Folder made from the schema alone, as start.sh makes it.</summary>
+    Protected Shared Sub Make_Schema_Database(ByVal Data_Folder As String)
         Directory.CreateDirectory(Data_Folder)
         Using Cn As New SqlServer.SqlServerConnection("Data Source=" & Data_Folder)
             Cn.Open()
@@ -55,6 +54,12 @@ Public MustInherit Class Program_Test
             Cn.ChangeDatabase("TaxBox")
             SqlServer.SqlCmd.RunScript(Cn, Path.Combine(Path.GetDirectoryName(GetType(Program_Test).Assembly.Location), "TaxBox_Schema.sql"))
         End Using
+    End Sub
+
+    ''' <summary>The schema, upgraded once per run to the program's version, as the first start does.</summary>
+    Private Shared Function Make_Template() As String
+        Dim Data_Folder As String = Path.Combine(Path.GetTempPath(), "taxbox-template-" & Guid.NewGuid().ToString("N"))
+        Make_Schema_Database(Data_Folder)
         Use_Database(Data_Folder)
         Assert.True(Public_Data.Data_Check_Version(GetType(Public_Main).Assembly.GetName().Version.ToString()))
         Return Data_Folder
