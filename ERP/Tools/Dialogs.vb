@@ -1,3 +1,5 @@
+' The framework's dialogs. Three of them are plain stand-ins for what cannot be had: Form_Report (the
+' report renderer), frm_D_Viewer (the dashboard viewer) and Update_Sytetia (the vendor's update server).
 Imports System.Configuration
 Imports System.IO
 Imports System.Xml.Linq
