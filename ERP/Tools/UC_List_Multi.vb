@@ -1,21 +1,16 @@
 Namespace Tools
 
     ''' <summary>
-    ''' A captioned list of ticked records. Value is their codes, comma-separated, ready for an
-    ''' IN (...) list; the lines come from the program through Z_Get_List_Data (codes and names).
+    ''' The shared part of the two multi-record pickers: a read-only line naming the picked records
+    ''' and a list button. Value is the picked codes, comma-separated, ready for an IN (...) list;
+    ''' "" for none, and an empty list is never valid.
     ''' </summary>
-    Public Class UC_List_Multi
+    Public MustInherit Class UC_List_Codes
         Inherits UC_Object
 
-        Private ReadOnly txt As New TextBox
-        Private WithEvents cmdList As New System.Windows.Forms.Button
-        Private ReadOnly Codes As New List(Of Long)
-        Private List_Code As List(Of Long)
-        Private List_Name As List(Of String)
-
-        Public Property MVC_Classes As ERP.Public.EMVC
-
-        Public Event Z_Get_List_Data(Sender As Object, ByRef IS_OK As Boolean, ByRef Data_Code As List(Of Long), ByRef Data_Name As List(Of String), Col_2 As Integer)
+        Protected ReadOnly txt As New TextBox
+        Protected WithEvents cmdList As New System.Windows.Forms.Button
+        Protected Codes As New List(Of Long)
 
         Public Sub New()
             txt.ReadOnly = True
@@ -33,21 +28,25 @@ Namespace Tools
             End Get
         End Property
 
-        ''' <summary>The ticked codes, comma-separated; "" for none. A single number may be assigned.</summary>
+        ''' <summary>The picked codes, comma-separated. A single number may be assigned.</summary>
         Public Property Value As String
             Get
                 Return String.Join(",", Codes)
             End Get
             Set(value As String)
-                Codes.Clear()
+                Codes = New List(Of Long)
                 For Each S In Split(If(value, ""), ",")
                     If Val(S) <> 0 Then Codes.Add(CLng(Val(S)))
                 Next
-                Show_Names()
+                Value_Assigned()
             End Set
         End Property
 
-        ''' <summary>An empty list would make an empty IN (): it is never a valid filter.</summary>
+        ''' <summary>After Value is assigned: shows the new codes' records.</summary>
+        Protected Overridable Sub Value_Assigned()
+            Show_Names()
+        End Sub
+
         Protected Overrides Function Is_Well_Formed() As Boolean
             Return Codes.Count > 0
         End Function
@@ -55,6 +54,38 @@ Namespace Tools
         Protected Overrides Function Is_Filled() As Boolean
             Return Codes.Count > 0
         End Function
+
+        Protected Overrides Sub Layout_Editor(ByVal Area As Rectangle)
+            Dim Btn As Integer = Math.Min(34, Area.Width)
+            Place_Button(cmdList, Btn, Area)
+            Place_Line(txt, Btn, Area.Width - Btn, Area)
+        End Sub
+
+        ''' <summary>Shows the picked records in the line.</summary>
+        Protected MustOverride Sub Show_Names()
+
+        ''' <summary>Lets the user pick from the list.</summary>
+        Protected MustOverride Sub List_Click()
+
+        Private Sub cmdList_Click(sender As Object, e As EventArgs) Handles cmdList.Click
+            List_Click()
+        End Sub
+
+    End Class
+
+    ''' <summary>
+    ''' A captioned list of ticked records. Value is their codes, comma-separated, ready for an
+    ''' IN (...) list; the lines come from the program through Z_Get_List_Data (codes and names).
+    ''' </summary>
+    Public Class UC_List_Multi
+        Inherits UC_List_Codes
+
+        Private List_Code As List(Of Long)
+        Private List_Name As List(Of String)
+
+        Public Property MVC_Classes As ERP.Public.EMVC
+
+        Public Event Z_Get_List_Data(Sender As Object, ByRef IS_OK As Boolean, ByRef Data_Code As List(Of Long), ByRef Data_Name As List(Of String), Col_2 As Integer)
 
         Protected Overrides Sub OnLoad(e As EventArgs)
             MyBase.OnLoad(e)
@@ -73,7 +104,7 @@ Namespace Tools
             Return True
         End Function
 
-        Private Sub Show_Names()
+        Protected Overrides Sub Show_Names()
             Dim Names As New List(Of String)
             For Each C In Codes
                 Dim I As Integer = If(List_Code Is Nothing, -1, List_Code.IndexOf(C))
@@ -82,7 +113,7 @@ Namespace Tools
             txt.Text = String.Join("، ", Names)
         End Sub
 
-        Private Sub cmdList_Click(sender As Object, e As EventArgs) Handles cmdList.Click
+        Protected Overrides Sub List_Click()
             If Not Load_List() Then Exit Sub
             Dim Ticked As New List(Of Integer)
             For Each C In Codes
@@ -98,12 +129,6 @@ Namespace Tools
             Show_Names()
         End Sub
 
-        Protected Overrides Sub Layout_Editor(ByVal Area As Rectangle)
-            Dim Btn As Integer = Math.Min(34, Area.Width)
-            Place_Button(cmdList, Btn, Area)
-            Place_Line(txt, Btn, Area.Width - Btn, Area)
-        End Sub
-
     End Class
 
     ''' <summary>
@@ -111,61 +136,25 @@ Namespace Tools
     ''' (Z_Click fills the code and name lists). Value is the codes, comma-separated.
     ''' </summary>
     Public Class UC_List_Multi_MSH
-        Inherits UC_Object
+        Inherits UC_List_Codes
 
-        Private ReadOnly txt As New TextBox
-        Private WithEvents cmdList As New System.Windows.Forms.Button
-        Private Codes As New List(Of Long)
         Private Names As New List(Of String)
 
         Public Property MVC_Classes As ERP.Public.EMVC
 
         Public Event Z_Click(Sender As Object, ByRef xCode As Long, ByRef Code_Data_List As List(Of Long), ByRef Data_Name_List As List(Of String))
 
-        Public Sub New()
-            txt.ReadOnly = True
-            txt.BorderStyle = BorderStyle.FixedSingle
-            cmdList.Text = "..."
-            cmdList.RightToLeft = RightToLeft.No
-            cmdList.Padding = Padding.Empty
-            Controls.Add(txt)
-            Controls.Add(cmdList)
+        ''' <summary>Assigned codes come without names.</summary>
+        Protected Overrides Sub Value_Assigned()
+            Names = New List(Of String)
+            Show_Names()
         End Sub
 
-        Protected Overrides ReadOnly Property Editor As Control
-            Get
-                Return cmdList
-            End Get
-        End Property
-
-        ''' <summary>The picked codes, comma-separated; "" for none.</summary>
-        Public Property Value As String
-            Get
-                Return String.Join(",", Codes)
-            End Get
-            Set(value As String)
-                Codes = New List(Of Long)
-                Names = New List(Of String)
-                For Each S In Split(If(value, ""), ",")
-                    If Val(S) <> 0 Then Codes.Add(CLng(Val(S)))
-                Next
-                Show_Names()
-            End Set
-        End Property
-
-        Protected Overrides Function Is_Well_Formed() As Boolean
-            Return Codes.Count > 0
-        End Function
-
-        Protected Overrides Function Is_Filled() As Boolean
-            Return Codes.Count > 0
-        End Function
-
-        Private Sub Show_Names()
+        Protected Overrides Sub Show_Names()
             txt.Text = If(Names.Count = Codes.Count AndAlso Codes.Count > 0, String.Join("، ", Names), String.Join(",", Codes))
         End Sub
 
-        Private Sub cmdList_Click(sender As Object, e As EventArgs) Handles cmdList.Click
+        Protected Overrides Sub List_Click()
             Dim xCode As Long = 0
             Dim C As New List(Of Long)(Codes), N As New List(Of String)(Names)
             RaiseEvent Z_Click(Me, xCode, C, N)
@@ -173,12 +162,6 @@ Namespace Tools
             Codes = New List(Of Long)(C)
             Names = If(N Is Nothing, New List(Of String), New List(Of String)(N))
             Show_Names()
-        End Sub
-
-        Protected Overrides Sub Layout_Editor(ByVal Area As Rectangle)
-            Dim Btn As Integer = Math.Min(34, Area.Width)
-            Place_Button(cmdList, Btn, Area)
-            Place_Line(txt, Btn, Area.Width - Btn, Area)
         End Sub
 
     End Class
