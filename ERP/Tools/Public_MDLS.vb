@@ -11,7 +11,9 @@ Namespace Tools
         Public Sub PM_EmptyError(ByVal Textbox As Object, ByVal LblCap As String, ByVal StringMSG As String, ByVal Duration As Integer, ByVal MyToolTipIcon As ToolTipIcon)
             Dim C As Control = TryCast(Textbox, Control)
             If C Is Nothing OrElse Not C.IsHandleCreated Then Exit Sub
-            If Tip Is Nothing Then Tip = New ToolTip With {.IsBalloon = True}
+            ' A new tip each time: Mono's tip window goes with the first form it was shown on.
+            If Tip IsNot Nothing Then Tip.Dispose()
+            Tip = New ToolTip With {.IsBalloon = True}
             Tip.ToolTipIcon = MyToolTipIcon
             If StringMSG = "" Then
                 Tip.ToolTipTitle = ""

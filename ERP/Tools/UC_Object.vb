@@ -144,10 +144,11 @@ Namespace Tools
 
         ''' <summary>
         ''' False, with an error balloon and the focus on the control, when the content is malformed
-        ''' or, for a required control, empty. Message replaces the balloon's default text.
+        ''' or, for a required control, empty; a disabled control is not checked. Message replaces
+        ''' the balloon's default text.
         ''' </summary>
         Public Function Check_Validate(Optional ByVal Message As String = Nothing) As Boolean
-            If Is_Well_Formed() AndAlso (Not IS_Validate OrElse Is_Filled()) Then Return True
+            If Not Enabled OrElse Is_Well_Formed() AndAlso (Not IS_Validate OrElse Is_Filled()) Then Return True
             If Message = Nothing Then
                 Message = If(Is_Filled(), "مقدار وارد شده معتبر نیست", "لطفا مقدار را وارد کنید")
             End If

@@ -162,6 +162,14 @@ Public Class GridEX
         MyBase.OnContextMenuStripChanged(e)
     End Sub
 
+    ''' <summary>The context strip's shortcut keys click its items (Mono hands them on only once the strip has shown).</summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        Dim Item = ContextMenuStrip?.Items.OfType(Of ToolStripMenuItem)().FirstOrDefault(Function(I) I.Enabled AndAlso I.ShortcutKeys = keyData)
+        If Item Is Nothing Then Return MyBase.ProcessCmdKey(msg, keyData)
+        Item.PerformClick()
+        Return True
+    End Function
+
 #Region "Building the rows"
 
     Private ReadOnly Property IsTree As Boolean

@@ -187,7 +187,10 @@ Public Class Form_Tests
 
         Save_User(0, "u1", "p1", {1130})
         Assert_View_Only("u1", "p1")
-        Save_User(2, "u1", Nothing, Nothing)
+        ' Saved with the password boxes disabled: the hash stays.
+        Dim Hash As String = CStr(Public_Data.Data_Find_Data_PR("SELECT ID_S FROM S_User_Setting WHERE Code_User = 2", Nothing))
+        Save(New Form_S_User_Setting(2), Sub(F) F.Email_User.Value = "u1@shop.ir")
+        Assert.Equal(Hash, CStr(Public_Data.Data_Find_Data_PR("SELECT ID_S FROM S_User_Setting WHERE Email_User = 'u1@shop.ir'", Nothing)))
         Assert_View_Only("u1", "p1")
         Save_User(2, "u1", "p2", Nothing)
         Assert.False(Sign_In("u1", "p1"))
