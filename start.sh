@@ -8,8 +8,8 @@ export MONO_IOMAP=all
 dotnet build 002_TaxBox/src/TaxBox.vbproj -c Release -nologo -v q -clp:ErrorsOnly
 bin=002_TaxBox/src/bin/Release/net48
 conn=$(sed -n 's/.*name="WS_Data".*connectionString="\([^"]*\)".*/\1/p' "$bin/TaxBox.exe.config")
-data=$(echo "$conn" | tr ';' '\n' | sed -n 's/^ *Data Source *= *//p')
-db=$(echo "$conn" | tr ';' '\n' | sed -n 's/^ *Initial Catalog *= *//p')
+data=$(echo "$conn" | tr ';' '\n' | sed -n 's/^ *Data Source *= *//Ip')
+db=$(echo "$conn" | tr ';' '\n' | sed -n 's/^ *Initial Catalog *= *//Ip')
 if [ ! -f "$data/$db.db" ]; then
   mkdir -p "$data"
   mono "$bin/SqlServer.exe" -S "$data" -Q "CREATE DATABASE [$db]"

@@ -562,7 +562,7 @@ Module Public_Data
                     Return False
                 End If
                 ' Without critical newer versions, the user may continue with the older program.
-                If Public_Main.PM_MsgBox("نسخه نرم افزار شما قدیمی تر از بانک اطلاعاتی است" & vbNewLine & "مایل به ادامه هستد؟") = MsgBoxResult.Yes Then
+                If Public_Main.PM_MsgBox("نسخه نرم افزار شما قدیمی تر از بانک اطلاعاتی است" & vbNewLine & "مایل به ادامه هستد؟", Msg_Type.Question) = MsgBoxResult.Yes Then
                     Return True
                 End If
                 Dim xFrm As New Form_Update("TaxBox", My.Application.Info.Version.ToString(), "1399/07/01")

@@ -145,4 +145,12 @@ Public Class Data_Tests
         Assert.Equal(1, Count("SELECT COUNT(*) FROM S_Version"))
         Assert.Empty(Messages)
     End Sub
+
+    <Fact>
+    Public Sub An_older_program_goes_on_with_a_newer_database_that_is_not_critical_when_the_user_says_yes()
+        Assert.True(Public_Data.Data_Data_PR("INSERT INTO S_Version (Name_Version, ISCritical) VALUES ('1.2026.01.046', 0)"))
+        On_Dialog(Of ERP.Tools.Form_Update)(Sub(F) F.Close())
+        Assert.True(Public_Data.Data_Check_Version("1.2026.1.45"))
+        Assert.Contains("مایل به ادامه", Messages.Single())
+    End Sub
 End Class
