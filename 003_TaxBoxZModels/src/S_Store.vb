@@ -149,7 +149,7 @@ Public Class S_Store
                 Select Code_KH AS {FaktorD.Code_W_Faktor.DB_Name}
                 ,Date_KH AS {FaktorD.Date_W_Faktor.DB_Name}
                 ,SN_KH AS {FaktorD.SN_Factor.DB_Name}
-                ,F.Code_SF AS {FaktorD.Code_S_Customer.DB_Name}
+                ,(SELECT Code_Customer FROM S_Customer WHERE S_Customer.Code_SF =  F.Code_SF) AS {FaktorD.Code_S_Customer.DB_Name}
                 ,Name_KH AS {FaktorD.CustomerName.DB_Name}
                 ,SF.Meli_SF AS {FaktorD.NationalCode.DB_Name}
                 ,SF.Post_SF AS {FaktorD.PostalCode.DB_Name}

@@ -172,8 +172,8 @@ Public Class W_Faktor_Items
     ''' <summary>
     ''' Copies the lines of one stored invoice, chosen by the Code_W_Faktor parameter, into the
     ''' staging table. Price, Price_Dis and Tax_Rate in the tax formulas are unqualified, so
-    ''' they resolve to columns of the same name in the source view. Both cash shares start at 0
-    ''' until a Naghd update fills them.
+    ''' they resolve to columns of the same name in the source view, whose discount is per piece;
+    ''' the line's is the quantity times it. Both cash shares start at 0 until a Naghd update fills them.
     ''' </summary>
     Function SQL_From_Sarresid(IS_Faktor As Boolean) As String
         Dim V As New V_Sarrsid_FaktorItems(IS_Faktor)
@@ -184,7 +184,7 @@ Public Class W_Faktor_Items
         ,{V.Num_Factor.DB_Name} as {Num_Factor.DB_Name} 
         ,{V.Code_P_MeasurementUnits.DB_Name}  AS {Code_P_MeasurementUnits.DB_Name} 
         ,{V.Price.DB_Name} as {Price.DB_Name} 
-        ,{V.Price_Dis.DB_Name} as {Price_Dis.DB_Name} 
+        ,{V.Num_Factor.DB_Name}*{V.Price_Dis.DB_Name} as {Price_Dis.DB_Name} 
         ,{V.Tax_Rate.DB_Name} as {Tax_Rate.DB_Name} 
         ,((({V.Num_Factor.DB_Name}* ({Price.DB_Name} -{Price_Dis.DB_Name}))/100)*{Tax_Rate.DB_Name}) as {Tax_Price.DB_Name} 
         ,((({V.Num_Factor.DB_Name}* ({Price.DB_Name} -{Price_Dis.DB_Name}))/100)*{Tax_Rate.DB_Name}) + ({V.Num_Factor.DB_Name}* ({Price.DB_Name} -{Price_Dis.DB_Name})) as {SUM_Price.DB_Name} 

@@ -70,7 +70,7 @@ Public Class W_Input_Items
         Dim xP As New P_Product
         Return $"INSERT INTO {Z_Name_TMP} ({NEWID_Faktor.DB_Name}, {Code_W_Input.DB_Name}, {Code_Product.DB_Name}, {Num_Factor.DB_Name}, {Price.DB_Name})
         SELECT @NEWID_Faktor, @Code_Data, P.{xP.Code_Product.DB_Name}, CAST(X.[{NumCol}] AS DECIMAL(18,4)), P.{xP.Price.DB_Name}
-        FROM [{Table_N}] X INNER JOIN {xP.Z_Name_Table} P ON P.{xP.Gtin.DB_Name} = CAST(X.[{BarcodeCol}] AS VARCHAR(100))"
+        FROM [{Table_N}] X INNER JOIN {xP.Z_Name_Table} P ON P.{xP.Gtin.DB_Name} = X.[{BarcodeCol}]"
     End Function
 End Class
 

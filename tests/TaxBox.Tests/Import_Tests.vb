@@ -166,23 +166,27 @@ Public Class Import_Tests
         Customer.Status.Value = 1
         Dim Code_Customer As Double
         Assert.True(Public_Data.Data_Set(Customer, 0, Nothing, Code_Customer))
-        Assert.Equal(1, List(Table_Type.Sarresid_Khadamat).MSH.RowCount)
-        Dim L As Form_List = List(Table_Type.Sarresid_Faktor)
-        Assert.Equal(1, L.MSH.RowCount)
-        On_Dialog(Of Form_W_Faktor)(Sub(F)
-                                         Pump()
-                                         Assert.Equal(2, F.MSH.RowCount)
-                                         F.CmdSave.PerformClick()
-                                     End Sub)
-        L.cmdOption1.PerformClick()
-        Pump()
+        For Each Type In {Table_Type.Sarresid_Faktor, Table_Type.Sarresid_Khadamat}
+            Dim L As Form_List = List(Type)
+            Assert.Equal(1, L.MSH.RowCount)
+            On_Dialog(Of Form_W_Faktor)(Sub(F)
+                                             Pump()
+                                             F.CmdSave.PerformClick()
+                                         End Sub)
+            L.cmdOption1.PerformClick()
+            Pump()
+        Next
         Dim W As New W_Faktor
         Assert.True(Public_Data.Data_Get(W, 0, Nothing, " WHERE SN_Factor = 7"))
         Assert.Equal(Code_Customer, CDbl(W.Code_S_Customer.Value))
         Assert.Equal("1403/05/12-00:00", W.Date_W_Faktor.Value)
-        Assert.Equal(30520.0, CDbl(W.SUM_End.Value))
+        ' The first line's discount is 1,000 a piece on two: 20,000 + 10,000 - 2,000 + VAT 2,520.
+        Assert.Equal({2000.0, 28000.0, 2520.0, 30520.0}, {CDbl(W.SUM_Dis.Value), CDbl(W.SUM_AfterDis.Value), CDbl(W.SUM_TaxA.Value), CDbl(W.SUM_End.Value)})
         Dim Lines As DataTable = Nothing
         Assert.True(Public_Data.WS_Data.WS_Data_Table_List_Class(New W_Faktor_Items, Lines, Nothing, " AND Code_W_Faktor = " & W.Code_W_Faktor.Value))
         Assert.Equal(2, Lines.Rows.Count)
+        ' The service invoice's buyer is the customer of its account too.
+        Assert.True(Public_Data.Data_Get(W, 0, Nothing, " WHERE SN_Factor = 9"))
+        Assert.Equal(Code_Customer, CDbl(W.Code_S_Customer.Value))
     End Sub
 End Class

@@ -260,6 +260,7 @@ Public Class Invoice_Tests
     Public Sub Items_are_imported_from_a_spreadsheet()
         Add_Product(1, 1000, "6260001")
         Add_Product(2, 500, "6260002")
+        Add_Product(3, 700, "6260000000011")
         Dim R As New Form_W_Input
         R.Show()
         Pump()
@@ -270,6 +271,11 @@ Public Class Invoice_Tests
         Pump()
         Assert.Equal(2, R.MSH.RowCount)
         Assert.Equal(5, Count("SELECT SUM(Num_Factor) FROM W_Input_Items_TMP"))
+        ' Barcodes stored as number cells.
+        Choose_Sheet({6260000000011L, 4})
+        R.CMD_Import_Excel.PerformClick()
+        Pump()
+        Assert.Equal(4, Count("SELECT Num_Factor FROM W_Input_Items_TMP WHERE Code_Product = 3"))
 
         Dim F As New Form_W_Faktor
         F.Show()
