@@ -69,6 +69,9 @@ namespace DevExpress.DashboardCommon {
 		public CardLightweightLayoutTemplate() {
 			mainValue.Context = this;
 			subValue.Context = this;
+			bottomValue.Context = this;
+			deltaIndicator.Context = this;
+			sparkline.Context = this;
 		}
 		/// <summary>
 		/// Builds a new CardLayout from the current element settings on every call.
