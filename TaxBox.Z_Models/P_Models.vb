@@ -8,12 +8,12 @@ Public Class P_Category
     Inherits MVC_Classes
     Public Property Code_P_Category As New V_Object("Code_P_Category", "کد دسته بندی", V_Object.DataType.Bigint, 0, True, V_Object.List_View_Type.Show)
     Public Property Name_P_Category As New V_Object("Name_P_Category", "نام دسته بندی", V_Object.DataType.Nvarchar, 50, True, V_Object.List_View_Type.Show)
-    Public Property Code_Category_Parent As New V_Object("Code_Category_Parent", "دسته بندی بالاتر", False, 135, V_Object.List_View_Type.Show, True, V_Object.DataType.Bigint)
+    Public Property Code_Category_Parent As New V_Object("Code_Category_Parent", "دسته بندی بالاتر", False, Table_Type.P_Category, V_Object.List_View_Type.Show, True, V_Object.DataType.Bigint)
     Public Property Description As New V_Object("Description", "توضیحات", V_Object.DataType.Nvarchar, 150, False, V_Object.List_View_Type.Show)
     Public Property Status As New V_Object("Status", "وضعیت", V_Object.DataType.bit, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Create As New V_Object("Date_Create", "تاریخ ثبت اولیه", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Update As New V_Object("Date_Update", "آخرین تغییرات", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Hide)
-    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, 100, V_Object.List_View_Type.Hide, False, V_Object.DataType.Bigint)
+    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, V_Object.List_View_Type.Hide, False, V_Object.DataType.Bigint)
     Public Property Save_Setting As New V_Object("Save_Setting", "Save_Setting", V_Object.DataType.Nvarchar, 50, True, V_Object.List_View_Type.Hide)
 
     Public Sub New()
@@ -35,11 +35,11 @@ Public Class P_TaxCategory
     Public Property Code_P_TaxCategory As New V_Object("Code_P_TaxCategory", "کد جدول مالیاتی", V_Object.DataType.Bigint, 0, True, V_Object.List_View_Type.Show)
     Public Property Name_P_TaxCategory As New V_Object("Name_P_TaxCategory", "عنوان جدول مالیاتی", V_Object.DataType.Nvarchar, 100, True, V_Object.List_View_Type.Show)
     Public Property Percentage As New V_Object("Percentage", "درصد مالیات", V_Object.DataType.Float, 5, True, V_Object.List_View_Type.Show)
-    Public Property Code_Country As New V_Object("Code_Country", "کشور", False, 103, V_Object.List_View_Type.Hide, True, V_Object.DataType.Bigint)
+    Public Property Code_Country As New V_Object("Code_Country", "کشور", False, Table_Type.S_Country, V_Object.List_View_Type.Hide, True, V_Object.DataType.Bigint)
     Public Property Status As New V_Object("Status", "وضعیت", V_Object.DataType.bit, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Create As New V_Object("Date_Create", "تاریخ ثبت اولیه", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Update As New V_Object("Date_Update", "آخرین تغییرات", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Hide)
-    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, 100, V_Object.List_View_Type.Hide, False, V_Object.DataType.Bigint)
+    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, V_Object.List_View_Type.Hide, False, V_Object.DataType.Bigint)
     Public Property Save_Setting As New V_Object("Save_Setting", "Save_Setting", V_Object.DataType.Nvarchar, 50, True, V_Object.List_View_Type.Hide)
 
     Public Sub New()
@@ -68,7 +68,7 @@ Public Class P_MeasurementUnits
     Public Property Status As New V_Object("Status", "وضعیت", V_Object.DataType.bit, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Create As New V_Object("Date_Create", "تاریخ ثبت اولیه", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Update As New V_Object("Date_Update", "آخرین تغییرات", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Hide)
-    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, 100, V_Object.List_View_Type.Hide, False, V_Object.DataType.Bigint)
+    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, V_Object.List_View_Type.Hide, False, V_Object.DataType.Bigint)
     Public Property Save_Setting As New V_Object("Save_Setting", "Save_Setting", V_Object.DataType.Nvarchar, 50, True, V_Object.List_View_Type.Hide)
     Public Property OldCode As New V_Object("OldCode", "کد در نرم افزار سررسید", V_Object.DataType.Varchar, 10, False, V_Object.List_View_Type.Show)
 

@@ -6,7 +6,7 @@ Public Class SH_Order
     Public Property Code_Order As V_Object = New V_Object("Code_Order", "شماره فاکتور", V_Object.DataType.T_Integer_Normal, 0, True, V_Object.List_View_Type.Default_Show)
     Public Property NEWID_Faktor As V_Object = New V_Object("NEWID_Faktor", "NEWID_Faktor", V_Object.DataType.T_ID, 0, False, V_Object.List_View_Type.Custome_List)
     Public Property Date_SH_Order As V_Object = New V_Object("Date_SH_Order", "تاریخ", V_Object.DataType.T_Date_Shamsi, 10, True, V_Object.List_View_Type.Default_Show)
-    Public Property Code_Store As V_Object = New V_Object("Code_Store", "کد فروشگاه", True, 101, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
+    Public Property Code_Store As V_Object = New V_Object("Code_Store", "کد فروشگاه", True, Table_Type.S_Store, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
     Public Property Code_Checkout As V_Object = New V_Object("Code_Checkout", "کد بستن صندوق", V_Object.DataType.T_Long, 0, False, V_Object.List_View_Type.Custome_List)
     Public Property Mobile As V_Object = New V_Object("Mobile", "همراه", V_Object.DataType.T_TellNumber, 11, False, V_Object.List_View_Type.Default_Show)
     Public Property Description As V_Object = New V_Object("Description", "توضیحات", V_Object.DataType.T_Varchar, 500, False, V_Object.List_View_Type.Custome_List)
@@ -18,7 +18,7 @@ Public Class SH_Order
     Public Property PaymentCash As V_Object = New V_Object("PaymentCash", "پرداخت نقدی", V_Object.DataType.T_Numaric_9_Number, 0, False, V_Object.List_View_Type.Default_Show)
     Public Property PaymentPOS As V_Object = New V_Object("PaymentPOS", "پرداخت POS", V_Object.DataType.T_Numaric_9_Number, 0, False, V_Object.List_View_Type.Default_Show)
     Public Property Date_Create As V_Object = New V_Object("Date_Create", "تاریخ ثبت اولیه", V_Object.DataType.T_Date_Time, 0, True, V_Object.List_View_Type.Custome_List)
-    Public Property Code_User As V_Object = New V_Object("Code_User", "کد کاربر", True, 100, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
+    Public Property Code_User As V_Object = New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
 
     Public Sub New()
         MyBase.New
@@ -41,8 +41,8 @@ End Class
 Public Class SH_Order_Items
     Inherits MVC_Classes
     Public Property ID_Order As V_Object = New V_Object("ID_Order", "کد", V_Object.DataType.T_Integer_Normal, 0, True, V_Object.List_View_Type.Default_Show)
-    Public Property Code_Order As V_Object = New V_Object("Code_Order", "شماره فاکتور", True, 207, V_Object.List_View_Type.Default_Show, True, V_Object.DataType.T_Long)
-    Public Property Code_Product As V_Object = New V_Object("Code_Product", "کد محصول", True, 130, V_Object.List_View_Type.Default_Show, True, V_Object.DataType.T_Long)
+    Public Property Code_Order As V_Object = New V_Object("Code_Order", "شماره فاکتور", True, Table_Type.SH_Order, V_Object.List_View_Type.Default_Show, True, V_Object.DataType.T_Long)
+    Public Property Code_Product As V_Object = New V_Object("Code_Product", "کد محصول", True, Table_Type.P_Product, V_Object.List_View_Type.Default_Show, True, V_Object.DataType.T_Long)
     Public Property Quantity As V_Object = New V_Object("Quantity", "تعداد", V_Object.DataType.Decimal, 0, True, V_Object.List_View_Type.Default_Show)
     Public Property UnitPrice As V_Object = New V_Object("UnitPrice", "قیمت واحد", V_Object.DataType.T_Numaric_9_Number, 0, False, V_Object.List_View_Type.Default_Show)
     Public Property Discount As V_Object = New V_Object("Discount", "تخفیف", V_Object.DataType.T_Numaric_9_Number, 0, False, V_Object.List_View_Type.Default_Show)

@@ -12,8 +12,8 @@ Public Class SH_Payment_Pos
     Public Property Price As V_Object = New V_Object("Price", "مبلغ", V_Object.DataType.T_Numaric_9_Number, 0, True, V_Object.List_View_Type.Default_Show)
     Public Property Code_Reference As V_Object = New V_Object("Code_Reference", "شماره ارجاع", V_Object.DataType.T_Long, 0, True, V_Object.List_View_Type.Default_Show)
     Public Property Code_Tracking As V_Object = New V_Object("Code_Tracking", "کد رهگیری", V_Object.DataType.T_Long, 0, False, V_Object.List_View_Type.Default_Show)
-    Public Property Code_Order As V_Object = New V_Object("Code_Order", "شماره فاکتور", False, 207, V_Object.List_View_Type.Default_Show, True, V_Object.DataType.T_Long)
-    Public Property Code_POS As V_Object = New V_Object("Code_POS", "کد POS", True, 205, V_Object.List_View_Type.Custome_List, True, V_Object.DataType.T_Long)
+    Public Property Code_Order As V_Object = New V_Object("Code_Order", "شماره فاکتور", False, Table_Type.SH_Order, V_Object.List_View_Type.Default_Show, True, V_Object.DataType.T_Long)
+    Public Property Code_POS As V_Object = New V_Object("Code_POS", "کد POS", True, Table_Type.S_POS, V_Object.List_View_Type.Custome_List, True, V_Object.DataType.T_Long)
     ''' <summary>
     ''' Builds a correlated subquery that reads the terminal name by Code_POS. Code_POS must stay
     ''' declared above this line, because property initializers run in declaration order and a later
@@ -24,9 +24,9 @@ Public Class SH_Payment_Pos
     Public Property Status As V_Object = New V_Object("Status", "وضعیت", V_Object.DataType.T_Status, 0, True, V_Object.List_View_Type.Custome_List)
     Public Property Date_Create As V_Object = New V_Object("Date_Create", "تاریخ ثبت اولیه", V_Object.DataType.T_Date_Time, 0, True, V_Object.List_View_Type.Custome_List)
     Public Property Date_Update As V_Object = New V_Object("Date_Update", "آخرین تغییرات", V_Object.DataType.T_Date_Time, 0, True, V_Object.List_View_Type.Custome_List)
-    Public Property Code_User As V_Object = New V_Object("Code_User", "کد کاربر", True, 100, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
+    Public Property Code_User As V_Object = New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
     Public Property Save_Setting As V_Object = New V_Object("Save_Setting", "Save_Setting", V_Object.DataType.T_Varchar, 50, True, V_Object.List_View_Type.Custome_List)
-    Public Property Code_Store As V_Object = New V_Object("Code_Store", "کد فروشگاه", False, 101, V_Object.List_View_Type.Default_Show, False, V_Object.DataType.T_Long)
+    Public Property Code_Store As V_Object = New V_Object("Code_Store", "کد فروشگاه", False, Table_Type.S_Store, V_Object.List_View_Type.Default_Show, False, V_Object.DataType.T_Long)
     Public Sub New()
         MyBase.new
         Z_Type = ERP.Public.EMVC.Table_Type.SH_Payment_pos

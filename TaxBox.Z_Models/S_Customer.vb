@@ -6,14 +6,14 @@ Public Class S_Customer
     Public Property CustomerType As V_Object = New V_Object("CustomerType", "نوع شخص خریدار", V_Object.DataType.T_Status, 1, True, V_Object.List_View_Type.Custome_List)
     Public Property CustomerName As V_Object = New V_Object("CustomerName", "نام مشتری", V_Object.DataType.T_Varchar, 50, True, V_Object.List_View_Type.Default_Show)
     Public Property Mobile As V_Object = New V_Object("Mobile", "همراه", V_Object.DataType.T_TellNumber, 11, False, V_Object.List_View_Type.Default_Show)
-    Public Property Code_S_City As V_Object = New V_Object("Code_S_City", "کد شهر", False, 104, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
+    Public Property Code_S_City As V_Object = New V_Object("Code_S_City", "کد شهر", False, Table_Type.S_City, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
     Public Property ADD_Customer As V_Object = New V_Object("ADD_Customer", "آدرس", V_Object.DataType.T_Varchar, 150, False, V_Object.List_View_Type.Custome_List)
     Public Property PostalCode As V_Object = New V_Object("PostalCode", "کد پستی", V_Object.DataType.T_Integer_Zero, 12, False, V_Object.List_View_Type.Custome_List)
     Public Property NationalCode As V_Object = New V_Object("NationalCode", "کد ملی", V_Object.DataType.T_Integer_Zero, 15, False, V_Object.List_View_Type.Custome_List)
     Public Property Shobe_CS As V_Object = New V_Object("Shobe_CS", "کد شعبه", V_Object.DataType.T_Integer_Zero, 10, False, V_Object.List_View_Type.Custome_List)
     Public Property EconomicalNumber As V_Object = New V_Object("EconomicalNumber", "شماره اقتصادی", V_Object.DataType.T_Integer_Zero, 11, False, V_Object.List_View_Type.Default_Show)
     Public Property Description As V_Object = New V_Object("Description", "توضیحات", V_Object.DataType.T_Varchar, 20000, False, V_Object.List_View_Type.Default_Show)
-    Public Property Code_Store As V_Object = New V_Object("Code_Store", "کد فروشگاه", True, 101, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
+    Public Property Code_Store As V_Object = New V_Object("Code_Store", "کد فروشگاه", True, Table_Type.S_Store, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
     Public Property Code_SF As V_Object = New V_Object("Code_SF", "کد مخاطب", V_Object.DataType.T_Long, 0, False, V_Object.List_View_Type.Default_Show)
     ''' <summary>
     ''' Reads Code_Store.DB_Name, so Code_Store has to stay declared above this line. The subquery
@@ -23,7 +23,7 @@ Public Class S_Customer
     Public Property Status As V_Object = New V_Object("Status", "وضعیت", V_Object.DataType.T_Status, 0, True, V_Object.List_View_Type.Custome_List)
     Public Property Date_Create As V_Object = New V_Object("Date_Create", "تاریخ ثبت اولیه", V_Object.DataType.T_Date_Time, 0, True, V_Object.List_View_Type.Custome_List)
     Public Property Date_Update As V_Object = New V_Object("Date_Update", "آخرین تغییرات", V_Object.DataType.T_Date_Time, 0, True, V_Object.List_View_Type.Custome_List)
-    Public Property Code_User As V_Object = New V_Object("Code_User", "کد کاربر", True, 100, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
+    Public Property Code_User As V_Object = New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, V_Object.List_View_Type.Custome_List, False, V_Object.DataType.T_Long)
     Public Property Save_Setting As V_Object = New V_Object("Save_Setting", "Save_Setting", V_Object.DataType.T_Varchar, 50, True, V_Object.List_View_Type.Custome_List)
     Public Sub New()
         MyBase.new

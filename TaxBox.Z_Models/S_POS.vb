@@ -44,10 +44,10 @@ Public Class S_POS
     Public Property TerminalID As New EMVC.V_Object("TerminalID", "شماره ترمینال", NVarchar, 15, True, EMVC.V_Object.List_View_Type.IS_hide)
 
 
-    Public Property Code_Bank As New EMVC.V_Object("Code_Bank", "کد حساب بانکی", True, 114, EMVC.V_Object.List_View_Type.IS_Show, True, _STR)
+    Public Property Code_Bank As New EMVC.V_Object("Code_Bank", "کد حساب بانکی", True, Table_Type.S_Bank, EMVC.V_Object.List_View_Type.IS_Show, True, _STR)
 
 
-    Public Property Code_Store As New EMVC.V_Object("Code_Store", "کد فروشگاه", True, 101, EMVC.V_Object.List_View_Type.IS_Show, False, _STR)
+    Public Property Code_Store As New EMVC.V_Object("Code_Store", "کد فروشگاه", True, Table_Type.S_Store, EMVC.V_Object.List_View_Type.IS_Show, False, _STR)
 
 
     Public Property ShortDescription As New EMVC.V_Object("ShortDescription", "توضیحات کوتاه", NVarchar, 500, False, EMVC.V_Object.List_View_Type.IS_hide)
@@ -62,7 +62,7 @@ Public Class S_POS
     Public Property Date_Update As New EMVC.V_Object("Date_Update", "آخرین تغییرات", [Date], 0, True, EMVC.V_Object.List_View_Type.IS_hide)
 
 
-    Public Property Code_User As New EMVC.V_Object("Code_User", "کد کاربر", True, 100, EMVC.V_Object.List_View_Type.IS_hide, False, _STR)
+    Public Property Code_User As New EMVC.V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, EMVC.V_Object.List_View_Type.IS_hide, False, _STR)
 
 
     Public Property Save_Setting As New EMVC.V_Object("Save_Setting", "Save_Setting", NVarchar, 50, True, EMVC.V_Object.List_View_Type.IS_hide)

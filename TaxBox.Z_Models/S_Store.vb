@@ -50,10 +50,10 @@ Public Class S_Store
         Tel2_Store = New V_Object("Tel2_Store", "تلفن 2", V_Object.DataType.TEL, 11, False, V_Object.List_View_Type.Hide)
         Fax_Store = New V_Object("Fax_Store", "فکس", V_Object.DataType.TEL, 11, False, V_Object.List_View_Type.Hide)
 
-        Code_S_City = New V_Object("Code_S_City", "کد شهر", False, 104, V_Object.List_View_Type.Hide, False, V_Object.DataType.FOREIGN_KEY)
+        Code_S_City = New V_Object("Code_S_City", "کد شهر", False, Table_Type.S_City, V_Object.List_View_Type.Hide, False, V_Object.DataType.FOREIGN_KEY)
         ShortDescription = New V_Object("ShortDescription", "توضیحات", V_Object.DataType.TEXT, 200, False, V_Object.List_View_Type.Hide)
         Sarresid_DBName = New V_Object("Sarresid_DBName", "نام دیتابیس سررسید اشاره", V_Object.DataType.TEXT, 150, False, V_Object.List_View_Type.Hide)
-        Code_Picture = New V_Object("Code_Picture", "تصویر", False, 102, V_Object.List_View_Type.Hide, True, V_Object.DataType.FOREIGN_KEY)
+        Code_Picture = New V_Object("Code_Picture", "تصویر", False, Table_Type.S_Picture, V_Object.List_View_Type.Hide, True, V_Object.DataType.FOREIGN_KEY)
 
 
         ADD_Store = New V_Object("ADD_Store", "آدرس", V_Object.DataType.TEXT, 150, False, V_Object.List_View_Type.Hide)
@@ -63,7 +63,7 @@ Public Class S_Store
         Status = New V_Object("Status", "وضعیت", V_Object.DataType.SHOW_ONLY, 0, True, V_Object.List_View_Type.Hide)
         Date_Create = New V_Object("Date_Create", "تاریخ ثبت اولیه", V_Object.DataType.DATE_SHORTDATE, 0, True, V_Object.List_View_Type.Hide)
         Date_Update = New V_Object("Date_Update", "آخرین تغییرات", V_Object.DataType.DATE_SHORTDATE, 0, True, V_Object.List_View_Type.Hide)
-        Code_User = New V_Object("Code_User", "کد کاربر", True, 100, V_Object.List_View_Type.Hide, False, V_Object.DataType.FOREIGN_KEY)
+        Code_User = New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, V_Object.List_View_Type.Hide, False, V_Object.DataType.FOREIGN_KEY)
 
         Save_Setting = New V_Object("Save_Setting", "Save_Setting", V_Object.DataType.TEXT, 50, True, V_Object.List_View_Type.Hide)
 

@@ -11,7 +11,7 @@ Public Class S_User_Log
 
     Public Property Code_User_Log As New V_Object("Code_User_Log", "کد", V_Object.DataType.PRIMARY_KEY, 0, True, V_Object.List_View_Type.Show)
     Public Property LogType As New V_Object("LogType", "نوع", V_Object.DataType.SHOW_ONLY, 0, True, V_Object.List_View_Type.Show)
-    Public Property Code_User As New V_Object("Code_User", "کد کاربر", False, 100, V_Object.List_View_Type.Show, False, V_Object.DataType.FOREIGN_KEY)
+    Public Property Code_User As New V_Object("Code_User", "کد کاربر", False, Table_Type.S_User_Setting, V_Object.List_View_Type.Show, False, V_Object.DataType.FOREIGN_KEY)
     Public Property Name_Version As New V_Object("Name_Version", "نسخه", V_Object.DataType.TEXT, 20, False, V_Object.List_View_Type.Show)
     Public Property IP_Log As New V_Object("IP_Log", "IP", V_Object.DataType.TEXT, 50, False, V_Object.List_View_Type.Show)
     Public Property PC_Name As New V_Object("PC_Name", "نام رایانه", V_Object.DataType.TEXT, 100, False, V_Object.List_View_Type.Show)

@@ -9,7 +9,7 @@ Public Class V_IN_Out
         Code_Sanad = New V_Object("Code_Sanad", "کد سند", V_Object.DataType.Int, 0, True, V_Object.List_View_Type.Normal)
         Date_Sanad = New V_Object("Date_Sanad", "تاریخ", V_Object.DataType.Date, 0, True, V_Object.List_View_Type.Normal)
         Noe_Sanad = New V_Object("Noe_Sanad", "نوع سند", V_Object.DataType.NVarchar, 20, False, V_Object.List_View_Type.Normal)
-        Code_Product = New V_Object("Code_Product", "کد محصول", True, 130, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
+        Code_Product = New V_Object("Code_Product", "کد محصول", True, Table_Type.P_Product, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
         ' This column is a correlated subquery, not a stored column: it looks up the product
         ' name through Code_Product. It reads Code_Product.DB_Name, so it must stay after the
         ' line that creates Code_Product. Otherwise that property is still Nothing here.
@@ -17,8 +17,8 @@ Public Class V_IN_Out
         Input = New V_Object("Input", "ورودی", V_Object.DataType.Bit, 0, True, V_Object.List_View_Type.Normal)
         OutPut = New V_Object("OutPut", "خروجی", V_Object.DataType.Bit, 0, True, V_Object.List_View_Type.Normal)
         ShortDescription = New V_Object("ShortDescription", "توضیحات", V_Object.DataType.NVarchar, 20000, False, V_Object.List_View_Type.Normal)
-        Code_User = New V_Object("Code_User", "کد کاربر", True, 100, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
-        Code_Store = New V_Object("Code_Store", "کد فروشگاه", False, 101, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
+        Code_User = New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
+        Code_Store = New V_Object("Code_Store", "کد فروشگاه", False, Table_Type.S_Store, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
 
         Z_Type = Table_Type.V_IN_Out
         Z_Caption = "ورود و خروج"

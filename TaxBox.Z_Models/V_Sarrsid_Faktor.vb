@@ -54,7 +54,7 @@ Public Class V_Sarrsid_Faktor
     Public Property Date_W_Faktor As New EMVC.V_Object("Date_W_Faktor", "تاریخ صدور", [DateTime], 0, True, EMVC.V_Object.List_View_Type.IS_Show)
 
 
-    Public Property Code_S_Customer As New EMVC.V_Object("Code_S_Customer", "خریدار", False, 106, EMVC.V_Object.List_View_Type.IS_Show, True, _STR)
+    Public Property Code_S_Customer As New EMVC.V_Object("Code_S_Customer", "خریدار", False, Table_Type.S_Customer, EMVC.V_Object.List_View_Type.IS_Show, True, _STR)
 
 
     Public Property CustomerName As New EMVC.V_Object("CustomerName", "نام مشتری", NVarchar, 50, True, EMVC.V_Object.List_View_Type.IS_Show)

@@ -16,10 +16,10 @@ Public Class V_Sarrsid_FaktorItems
     ''' </summary>
     Public Sub New(IS_Faktor As Boolean)
         ID_Faktor = New V_Object("ID_Faktor", "کد", V_Object.DataType.Int, 0, True, V_Object.List_View_Type.Normal)
-        Code_W_Faktor = New V_Object("Code_W_Faktor", "کد فاکتور", True, 161, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
-        Code_Product = New V_Object("Code_Product", "کد محصول", True, 130, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
+        Code_W_Faktor = New V_Object("Code_W_Faktor", "کد فاکتور", True, Table_Type.W_Faktor, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
+        Code_Product = New V_Object("Code_Product", "کد محصول", True, Table_Type.P_Product, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
         Num_Factor = New V_Object("Num_Factor", "مقدار", V_Object.DataType.Float, 0, True, V_Object.List_View_Type.Normal)
-        Code_P_MeasurementUnits = New V_Object("Code_P_MeasurementUnits ", "کد واحد اندازه گیری", True, 134, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
+        Code_P_MeasurementUnits = New V_Object("Code_P_MeasurementUnits ", "کد واحد اندازه گیری", True, Table_Type.P_MeasurementUnits, V_Object.List_View_Type.Normal, True, V_Object.DataType.Int)
         Price = New V_Object("Price", "قیمت", V_Object.DataType.Bigint, 0, True, V_Object.List_View_Type.Normal)
         Price_Dis = New V_Object("Price_Dis", "تخفیف", V_Object.DataType.Bigint, 0, True, V_Object.List_View_Type.Normal)
         Tax_Rate = New V_Object("Tax_Rate", "نرخ مالیات", V_Object.DataType.Decimal, 0, False, V_Object.List_View_Type.Normal)

@@ -21,12 +21,8 @@ Public Class W_Faktor_Items
     Public Property ID_Faktor As New V_Object("ID_Faktor", "کد", V_Object.DataType.Dt_Integer, 0, True, V_Object.List_View_Type.List_Visible)
     Public Property NEWID_Faktor As New V_Object("NEWID_Faktor", "NEWID_Faktor", V_Object.DataType.Dt_Guid, 0, False, V_Object.List_View_Type.List_Show)
 
-    ''' <summary>
-    ''' The number 161 and the 130 and 134 below are passed to V_Object as they stand; their
-    ''' meaning is set inside V_Object.
-    ''' </summary>
-    Public Property Code_W_Faktor As New V_Object("Code_W_Faktor", "کد فاکتور", True, 161, V_Object.List_View_Type.List_Show, True, V_Object.DataType.Dt_Integer)
-    Property Code_Product As New V_Object("Code_Product", "کد محصول", True, 130, V_Object.List_View_Type.List_Visible, True, V_Object.DataType.Dt_Integer)
+    Public Property Code_W_Faktor As New V_Object("Code_W_Faktor", "کد فاکتور", True, Table_Type.W_Faktor, V_Object.List_View_Type.List_Show, True, V_Object.DataType.Dt_Integer)
+    Property Code_Product As New V_Object("Code_Product", "کد محصول", True, Table_Type.P_Product, V_Object.List_View_Type.List_Visible, True, V_Object.DataType.Dt_Integer)
     ''' <summary>
     ''' Correlated subqueries like this one are shown in lists only. They pair the staging row
     ''' with the product through the alias F2.
@@ -37,7 +33,7 @@ Public Class W_Faktor_Items
     Property Num_Factor As New V_Object("Num_Factor", "مقدار", V_Object.DataType.Dt_Guid, 0, True, V_Object.List_View_Type.List_Visible)
     Property Vazn As New V_Object("Vazn", "وزن خالص", V_Object.DataType.Dt_Guid, 0, True, V_Object.List_View_Type.List_Show)
 
-    Property Code_P_MeasurementUnits As New V_Object("Code_P_MeasurementUnits ", "کد واحد اندازه گیری", True, 134, V_Object.List_View_Type.List_Show, True, V_Object.DataType.Dt_Integer)
+    Property Code_P_MeasurementUnits As New V_Object("Code_P_MeasurementUnits ", "کد واحد اندازه گیری", True, Table_Type.P_MeasurementUnits, V_Object.List_View_Type.List_Show, True, V_Object.DataType.Dt_Integer)
     Property SN_MeasurementUnits As New V_Object($"(Select {New P_MeasurementUnits().SN_MU.DB_Name} From {New P_MeasurementUnits().Z_Name_Table} F2 Where {Table_TMP}.{Code_P_MeasurementUnits.DB_Name}= F2.{Code_P_MeasurementUnits.DB_Name})", "شناسه واحد", V_Object.DataType.Dt_Varchar, 50, True, V_Object.List_View_Type.List_View_Only)
     Property Name_P_MeasurementUnits As New V_Object($"(Select {New P_MeasurementUnits().Z_Name_Caption} From {New P_MeasurementUnits().Z_Name_Table} F2 Where {Table_TMP}.{Code_P_MeasurementUnits.DB_Name}= F2.{Code_P_MeasurementUnits.DB_Name})", "واحد اندازه گیری", V_Object.DataType.Dt_Varchar, 50, True, V_Object.List_View_Type.List_View_Only)
 

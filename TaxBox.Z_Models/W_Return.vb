@@ -24,11 +24,11 @@ Public Class W_Return
 
 #Region "Field TABLES"
     Public Property Code_W_Return As New V_Object("Code_W_Return", "کد برگشت", ERP.Public.EMVC.V_Object.DataType.Number, 0, True, ERP.Public.EMVC.V_Object.List_View_Type.Show)
-    Public Property Code_Picture As New V_Object("Code_Picture", "تصویر", False, 102, ERP.Public.EMVC.V_Object.List_View_Type.Hide, True, ERP.Public.EMVC.V_Object.DataType.Number_FK)
+    Public Property Code_Picture As New V_Object("Code_Picture", "تصویر", False, Table_Type.S_Picture, ERP.Public.EMVC.V_Object.List_View_Type.Hide, True, ERP.Public.EMVC.V_Object.DataType.Number_FK)
     Public Property Date_W_Return As New V_Object("Date_W_Return", "تاریخ", ERP.Public.EMVC.V_Object.DataType.Date_PersianDate, 0, True, ERP.Public.EMVC.V_Object.List_View_Type.Show)
     Public Property DateClearance As New V_Object("DateClearance", "تاریخ ارسال", ERP.Public.EMVC.V_Object.DataType.Date_PersianDate, 0, False, ERP.Public.EMVC.V_Object.List_View_Type.Hide)
 
-    Public Property Code_Store_2 As New V_Object("Code_Store_2", "کد فروشگاه مقصد", False, 101, ERP.Public.EMVC.V_Object.List_View_Type.Hide, True, ERP.Public.EMVC.V_Object.DataType.Number_FK)
+    Public Property Code_Store_2 As New V_Object("Code_Store_2", "کد فروشگاه مقصد", False, Table_Type.S_Store, ERP.Public.EMVC.V_Object.List_View_Type.Hide, True, ERP.Public.EMVC.V_Object.DataType.Number_FK)
     ''' <summary>
     ''' Property initializers run in declaration order. Code_Store_2 must stay above this line, or
     ''' its DB_Name is read before it is set. When no store matches, the subquery yields NULL.
@@ -52,7 +52,7 @@ Public Class W_Return
     Public Property Status_Str As New V_Object("Case Status When 1 Then 'در حال بررسی' When 2 then 'ارسال به مقصد' When 3 then 'دریافت شده' end", "وضعیت فعلی", ERP.Public.EMVC.V_Object.DataType.Text, 50, True, ERP.Public.EMVC.V_Object.List_View_Type.Show_Filtered)
     Public Property ShortDescription As New V_Object("ShortDescription", "توضیحات کوتاه", ERP.Public.EMVC.V_Object.DataType.Text, 20000, False, ERP.Public.EMVC.V_Object.List_View_Type.Show)
     Public Property Status As New V_Object("Status", "وضعیت", ERP.Public.EMVC.V_Object.DataType.YesNo, 0, True, ERP.Public.EMVC.V_Object.List_View_Type.Hide)
-    Public Property Code_Store As New V_Object("Code_Store", "کد فروشگاه", True, 101, ERP.Public.EMVC.V_Object.List_View_Type.Hide, False, ERP.Public.EMVC.V_Object.DataType.Number_FK)
+    Public Property Code_Store As New V_Object("Code_Store", "کد فروشگاه", True, Table_Type.S_Store, ERP.Public.EMVC.V_Object.List_View_Type.Hide, False, ERP.Public.EMVC.V_Object.DataType.Number_FK)
     ''' <summary>
     ''' The key column is written as a literal here. If Code_Store's DB name changes, this string
     ''' must change with it.
@@ -60,7 +60,7 @@ Public Class W_Return
     Public Property Name_Store As New V_Object(String.Format("(Select {0} From {1} F2 Where {2}.{3}= F2.{3})", New S_Store().Name_Store.DB_Name, New S_Store().Z_Name_Table, Table_TMP, "Code_Store"), "فروشگاه", ERP.Public.EMVC.V_Object.DataType.Text, 50, True, ERP.Public.EMVC.V_Object.List_View_Type.Show_Filtered)
     Public Property Date_Create As New V_Object("Date_Create", "تاریخ ثبت اولیه", ERP.Public.EMVC.V_Object.DataType.Date_TimeOfDay, 0, True, ERP.Public.EMVC.V_Object.List_View_Type.Hide)
     Public Property Date_Update As New V_Object("Date_Update", "آخرین تغییرات", ERP.Public.EMVC.V_Object.DataType.Date_TimeOfDay, 0, True, ERP.Public.EMVC.V_Object.List_View_Type.Hide)
-    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, 100, ERP.Public.EMVC.V_Object.List_View_Type.Hide, False, ERP.Public.EMVC.V_Object.DataType.Number_FK)
+    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, ERP.Public.EMVC.V_Object.List_View_Type.Hide, False, ERP.Public.EMVC.V_Object.DataType.Number_FK)
     Public Property Save_Setting As New V_Object("Save_Setting", "Save_Setting", ERP.Public.EMVC.V_Object.DataType.Text, 50, True, ERP.Public.EMVC.V_Object.List_View_Type.Hide)
 #End Region
 

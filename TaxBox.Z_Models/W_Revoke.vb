@@ -28,7 +28,7 @@ Public Class W_Revoke
 
     Public Property Date_W_Faktor As New V_Object("Date_W_Faktor", "تاریخ صدور", ERP.Public.EMVC.V_Object.DataType.Date_PersianDate, 16, True, ERP.Public.EMVC.V_Object.List_View_Type.Show)
 
-    Public Property Code_Store As New V_Object("Code_Store", "کد فروشگاه", True, 101, ERP.Public.EMVC.V_Object.List_View_Type.Hide, True, ERP.Public.EMVC.V_Object.DataType.Number_FK)
+    Public Property Code_Store As New V_Object("Code_Store", "کد فروشگاه", True, Table_Type.S_Store, ERP.Public.EMVC.V_Object.List_View_Type.Hide, True, ERP.Public.EMVC.V_Object.DataType.Number_FK)
 
     Public Property Olgo As New V_Object("Olgo", "الگوی صورتحساب", ERP.Public.EMVC.V_Object.DataType.YesNo, 1, True, ERP.Public.EMVC.V_Object.List_View_Type.Hide)
 
@@ -68,7 +68,7 @@ Public Class W_Revoke
 
     Public Property Date_Update As New V_Object("Date_Update", "آخرین تغییرات", ERP.Public.EMVC.V_Object.DataType.Date_TimeOfDay, 0, True, ERP.Public.EMVC.V_Object.List_View_Type.Hide)
 
-    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, 100, ERP.Public.EMVC.V_Object.List_View_Type.Show, False, ERP.Public.EMVC.V_Object.DataType.Number_FK)
+    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, ERP.Public.EMVC.V_Object.List_View_Type.Show, False, ERP.Public.EMVC.V_Object.DataType.Number_FK)
 
     Public Property Save_Setting As New V_Object("Save_Setting", "Save_Setting", ERP.Public.EMVC.V_Object.DataType.Text, 50, True, ERP.Public.EMVC.V_Object.List_View_Type.Hide)
 

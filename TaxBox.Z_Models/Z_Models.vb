@@ -9,10 +9,10 @@ Public Class P_Product
     Public Property Sku As New V_Object("Sku", "شناسه کالا در دارایی", V_Object.DataType.Nvarchar, 100, True, V_Object.List_View_Type.Show)
     Public Property Gtin As New V_Object("Gtin", "شماره تجاری جهانی", V_Object.DataType.Nvarchar, 100, False, V_Object.List_View_Type.Hide)
     Public Property Price As New V_Object("Price", "قیمت", V_Object.DataType.Float, 0, True, V_Object.List_View_Type.Hide)
-    Public Property Code_P_TaxCategory As New V_Object("Code_P_TaxCategory", "جدول مالیاتی", True, 133, V_Object.List_View_Type.Hide, True, V_Object.DataType.Bigint)
-    Public Property Code_P_Category As New V_Object("Code_P_Category ", "دسته بندی اصلی", True, 135, V_Object.List_View_Type.Hide, True, V_Object.DataType.Bigint)
+    Public Property Code_P_TaxCategory As New V_Object("Code_P_TaxCategory", "جدول مالیاتی", True, Table_Type.P_TaxCategory, V_Object.List_View_Type.Hide, True, V_Object.DataType.Bigint)
+    Public Property Code_P_Category As New V_Object("Code_P_Category ", "دسته بندی اصلی", True, Table_Type.P_Category, V_Object.List_View_Type.Hide, True, V_Object.DataType.Bigint)
     Public Property Name_P_Category As New V_Object(String.Format("(Select {0} From {1} F2 Where {2}.{3}= F2.{3})", New P_Category().Z_Name_Caption, New P_Category().Z_Name_Table, Table_TMP, Code_P_Category.DB_Name), "دسته بندی", V_Object.DataType.Nvarchar, 50, True, V_Object.List_View_Type.LookUp_DB)
-    Public Property Code_P_MeasurementUnits As New V_Object("Code_P_MeasurementUnits ", "کد واحد اندازه گیری", True, 134, V_Object.List_View_Type.Hide, True, V_Object.DataType.Bigint)
+    Public Property Code_P_MeasurementUnits As New V_Object("Code_P_MeasurementUnits ", "کد واحد اندازه گیری", True, Table_Type.P_MeasurementUnits, V_Object.List_View_Type.Hide, True, V_Object.DataType.Bigint)
     Public Property Name_P_MeasurementUnits As New V_Object(String.Format("(Select {0} From {1} F2 Where {2}.{3}= F2.{3})", New P_MeasurementUnits().Z_Name_Caption, New P_MeasurementUnits().Z_Name_Table, Table_TMP, Code_P_MeasurementUnits.DB_Name), "واحد اندازه گیری", V_Object.DataType.Nvarchar, 50, True, V_Object.List_View_Type.LookUp_DB)
     Public Property StockQuantity As New V_Object("StockQuantity", "موجودی دستی اول دوره", V_Object.DataType.int, 0, False, V_Object.List_View_Type.Hide)
     Public Property LowStockNum As New V_Object("LowStockNum", "حد سفارش کالا", V_Object.DataType.int, 0, False, V_Object.List_View_Type.Hide)
@@ -28,7 +28,7 @@ Public Class P_Product
     Public Property Status As New V_Object("Status", "وضعیت", V_Object.DataType.bit, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Create As New V_Object("Date_Create", "تاریخ ثبت اولیه", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Update As New V_Object("Date_Update", "آخرین تغییرات", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Show)
-    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, 100, V_Object.List_View_Type.Hide, False, V_Object.DataType.Bigint)
+    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, V_Object.List_View_Type.Hide, False, V_Object.DataType.Bigint)
     Public Property Save_Setting As New V_Object("Save_Setting", "Save_Setting", V_Object.DataType.Nvarchar, 50, True, V_Object.List_View_Type.Hide)
 
     Public Function GET_P_Inventory_CS() As String
@@ -149,7 +149,7 @@ Public Class W_Provider
     Public Property Status As New V_Object("Status", "وضعیت", V_Object.DataType.bit, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Create As New V_Object("Date_Create", "تاریخ ثبت اولیه", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Hide)
     Public Property Date_Update As New V_Object("Date_Update", "آخرین تغییرات", V_Object.DataType.DateTime, 0, True, V_Object.List_View_Type.Hide)
-    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, 100, V_Object.List_View_Type.Hide, False, V_Object.DataType.Bigint)
+    Public Property Code_User As New V_Object("Code_User", "کد کاربر", True, Table_Type.S_User_Setting, V_Object.List_View_Type.Hide, False, V_Object.DataType.Bigint)
     Public Property Save_Setting As New V_Object("Save_Setting", "Save_Setting", V_Object.DataType.Nvarchar, 50, True, V_Object.List_View_Type.Hide)
 
     Public Sub New()

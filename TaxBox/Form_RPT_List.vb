@@ -69,15 +69,15 @@ Public Class Form_RPT_List
             Case 0
                 CMD_Report_Click(Me.CMD_Report_1, Nothing)
                 TabControl1_SelectedIndexChanged(Nothing, Nothing)
-            Case 1
+            Case E_Report_Type.Order
                 Me.TabControl1.SelectedIndex = 4
                 TabControl1_SelectedIndexChanged(Nothing, Nothing)
                 CMD_Report_Click(Me.CMD_Report_1, Nothing)
-            Case 2
+            Case E_Report_Type.Order_Items
                 Me.TabControl1.SelectedIndex = 5
                 TabControl1_SelectedIndexChanged(Nothing, Nothing)
                 CMD_Report_Click(Me.CMD_Report_2, Nothing)
-            Case 3
+            Case E_Report_Type.In_Out
                 Me.TabControl1.SelectedIndex = 2
                 TabControl1_SelectedIndexChanged(Nothing, Nothing)
                 CMD_Report_Click(Me.CMD_Report_1, Nothing)

@@ -631,7 +631,7 @@ Partial Public Class Form_W_Faktor
 
         If Daryafteh_Serial = Nothing Then
 
-            Data_Data_PR(xCls_Object.SQL_Update_Status(Code_Data, 5), P, 0)
+            Data_Data_PR(xCls_Object.SQL_Update_Status(Code_Data, Z_Models.MVC_Classes.Status_Type.Ebtal), P, 0)
             PM_MsgBox("ارسال به سامانه با موفقیت انجام شد")
             Return True
 

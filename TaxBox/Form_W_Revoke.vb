@@ -153,7 +153,7 @@ Public Class Form_W_Revoke
         ' "" as equal.
         Select Case Send_Serial
             Case Nothing
-                Dim SQL = xCls_Object.SQL_Update_Status(Code_Data, 5)
+                Dim SQL = xCls_Object.SQL_Update_Status(Code_Data, Z_Models.MVC_Classes.Status_Type.Ebtal)
                 Data_Data_PR(SQL, X_Param, 0)
                 PM_MsgBox("ارسال به سامانه با موفقیت انجام شد", Public_Error.Msg_Type.Etelaat, "", Public_Error.MSG_Button_Type.Pish_Farz)
                 Return True

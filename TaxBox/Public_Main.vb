@@ -149,8 +149,8 @@ Public Module Public_Main
         ERP.Tools.Public_MDLS.PM_EmptyError(Textbox, LblCap, StringMSG, Duration, MyToolTipIcon)
     End Sub
 
-    Public Function PM_MsgBox(ByVal Txt As String, Optional ByVal Noe As ERP.Tools.Public_Error.Msg_Type = 0,
-          Optional ByVal Caption As String = "", Optional ByVal xNoe_Button As ERP.Tools.Public_Error.MSG_Button_Type = 0) As MsgBoxResult
+    Public Function PM_MsgBox(ByVal Txt As String, Optional ByVal Noe As ERP.Tools.Public_Error.Msg_Type = ERP.Tools.Public_Error.Msg_Type.Information,
+          Optional ByVal Caption As String = "", Optional ByVal xNoe_Button As ERP.Tools.Public_Error.MSG_Button_Type = ERP.Tools.Public_Error.MSG_Button_Type.Pish_Farz) As MsgBoxResult
 
         Return ERP.Tools.Public_Error.PM_MsgBox(Txt, Noe, Caption, xNoe_Button, My.Settings.Form_BackColor, My.Settings.Cmd_BackColor)
     End Function
@@ -215,7 +215,7 @@ Public Module Public_Main
             ' A difference of 10 minutes or less returns True without asking. Declining the
             ' correction returns False.
             If MinDiff > 10 Then
-                If PM_MsgBox("زمان سیستم شما با سرور " & MinDiff & " دقیقه اختلاف دارد, تصحیح شود؟", 4) = MsgBoxResult.Yes Then
+                If PM_MsgBox("زمان سیستم شما با سرور " & MinDiff & " دقیقه اختلاف دارد, تصحیح شود؟", ERP.Tools.Public_Error.Msg_Type.Question) = MsgBoxResult.Yes Then
                     ' Setting Today and TimeString changes the system clock. If that throws, the
                     ' error is shown and False is returned.
                     Today = Data_GetDateTime()

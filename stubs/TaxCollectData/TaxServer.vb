@@ -159,7 +159,7 @@ Namespace TaxCollect
             If Errors.Count = 0 AndAlso TaxId <> TaxIdentity.Make(MemoryId, TaxIdentity.FromMilliseconds(CLng(Num(H("indatim")))), CLng(Num(H("inno")))) Then
                 Errors.Add("taxid: '" & TaxId & "' is not the serial of memory id " & MemoryId & ", issue day and inno")
             End If
-            If Subject < 1 OrElse Subject > 4 Then Errors.Add("ins: must be 1 to 4")
+            If Subject < TaxSubject.Original OrElse Subject > TaxSubject.Return Then Errors.Add("ins: must be 1 to 4")
             If CStr(H("tins")) <> CStr(Taxpayer("economicCode")) Then Errors.Add("tins: '" & CStr(H("tins")) & "' is not the economic code of memory id " & MemoryId)
             Dim Earlier As List(Of JObject) = Accepted(Folder).ToList()
 

@@ -183,7 +183,7 @@ Public Class Form_Tests
     Public Sub A_user_given_only_view_sees_the_list_without_its_buttons_and_keeps_the_rights_through_edits()
         Dim Tree As DataTable = Opened(New Form_S_User_Setting).MSH.Grid.DataSource
         Assert.Contains(Tree.Rows.Cast(Of DataRow), Function(R) R("Fild2").ToString() = "کالا و انبار" AndAlso IsDBNull(R("Fild3")))
-        Assert.Contains(Tree.Rows.Cast(Of DataRow), Function(R) CInt(R("Fild1")) = 130 AndAlso CInt(R("Fild3")) = Category.TaxBox)
+        Assert.Contains(Tree.Rows.Cast(Of DataRow), Function(R) CInt(R("Fild1")) = Table_Type.MT_P_Product AndAlso CInt(R("Fild3")) = Category.TaxBox)
 
         Save_User(0, "u1", "p1", {1130})
         Assert_View_Only("u1", "p1")

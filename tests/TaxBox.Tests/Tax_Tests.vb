@@ -107,7 +107,7 @@ Public Class Tax_Tests
         Send(Code)
         Assert.True(Form_List_Option.Option_W_Faktor_Ebtal(Code))
         Dim F As W_Faktor = Invoice(Code)
-        Assert.Equal(5, CInt(F.Send_Status.Value))
+        Assert.Equal(CInt(MVC_Classes.Status_Type.Ebtal), CInt(F.Send_Status.Value))
         Assert.StartsWith("A1B2C3", CStr(F.Reject_Serial.Value))
         Assert.NotEqual("", CStr(F.Reject_Peygiry.Value))
         Assert.Contains("ابطال با موفقیت انجام شد", Messages)
@@ -176,7 +176,7 @@ Public Class Tax_Tests
         For Each Saved As Long In Codes
             Dim R As New W_Revoke
             Assert.True(Public_Data.Data_Get(R, Saved))
-            Assert.Equal(5, CInt(R.Send_Status.Value))
+            Assert.Equal(CInt(MVC_Classes.Status_Type.Ebtal), CInt(R.Send_Status.Value))
         Next
     End Sub
 
