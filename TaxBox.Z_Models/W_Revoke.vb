@@ -80,10 +80,10 @@ Public Class W_Revoke
     ''' Sets the send status of one cancellation by its key. NewStatus should be a code that
     ''' Send_StatusView maps, or the list shows an empty status.
     ''' </summary>
-    Public Function SQL_Update_Status(Code_Faktor As Long, NewStatus As Long) As String
+    Public Function SQL_Update_Status(Code_Revoke As Long, NewStatus As Long) As String
         ' Both values are Long and are placed without quotes. The WHERE on the identity key
         ' matches at most one row.
-        Dim SQL As String = $"UPDATE {Z_Name_Table} SET {Send_Status.DB_Name} = {NewStatus} WHERE {Code_W_Revoke.DB_Name} = {Code_Faktor}"
+        Dim SQL As String = $"UPDATE {Z_Name_Table} SET {Send_Status.DB_Name} = {NewStatus} WHERE {Code_W_Revoke.DB_Name} = {Code_Revoke}"
         Return SQL
     End Function
 End Class

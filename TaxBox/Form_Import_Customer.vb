@@ -12,7 +12,7 @@ Public Class Form_Import_Customer
         Me.Text = xCls_Object.Z_Caption
     End Sub
 
-    Private Sub Form_SH_NewPrice_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub Form_Import_Customer_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
     End Sub
 

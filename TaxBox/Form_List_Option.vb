@@ -55,31 +55,31 @@ Module Form_List_Option
                     PM_MsgBox("فاکتور قابل ابطال نمی باشد")
                     Return False
             End Select
-            Dim Bodi As String = Nothing
+            Dim Reject_Serial As String = Nothing
             Dim Taxcollect As Z_TaxCollecting = New Z_TaxCollecting(Data_info.PrivateKey.Value, Data_info.TaxServerURL.Value, Data_info.TaxID.Value)
-            Dim DataStringJson2 As String = Taxcollect.Reject_Faktor(Data_info.TaxID.Value, Data_info.Code_Eghtesadi.Value, Data_Faktor, Bodi)
-            Dim Json_Body As String = Nothing
-            If DataStringJson2 = Nothing Then
+            Dim Reject_Peygiry As String = Taxcollect.Reject_Faktor(Data_info.TaxID.Value, Data_info.Code_Eghtesadi.Value, Data_Faktor, Reject_Serial)
+            Dim Inquiry_Result As String = Nothing
+            If Reject_Peygiry = Nothing Then
                 Return True
             End If
             ' The rejection reference is stored before the inquiry, so it is kept even if the
             ' inquiry fails.
-            Dim Qry As String = Data_Faktor.SQL_Reject(Code_Data, DataStringJson2, Bodi)
+            Dim Qry As String = Data_Faktor.SQL_Reject(Code_Data, Reject_Peygiry, Reject_Serial)
             Dim Code As Double = 0
             Public_Data.Data_Data_PR(Qry, , Code)
             ' Blocks the calling UI thread for 3000 ms before querying the reference.
             System.Threading.Thread.Sleep(3000)
-            Dim DataStringJson_Ruterneed As String = Taxcollect.InquiryByReferenceId(DataStringJson2, Json_Body)
+            Dim Inquiry_Reply As String = Taxcollect.InquiryByReferenceId(Reject_Peygiry, Inquiry_Result)
 
-            ' The status becomes Ebtal only when the inquiry leaves Json_Body empty; otherwise the
-            ' response is shown, and the function still returns True.
-            If Json_Body = Nothing Then
+            ' The status becomes Ebtal only when the inquiry leaves Inquiry_Result empty; otherwise
+            ' the response is shown, and the function still returns True.
+            If Inquiry_Result = Nothing Then
                 Dim Qry1 As String = Data_Faktor.SQL_Update_Status(Code_Data, Z_Models.MVC_Classes.Status_Type.Ebtal)
                 Code = 0
                 Public_Data.Data_Data_PR(Qry1, , Code)
                 PM_MsgBox("ابطال با موفقیت انجام شد", Tools.Public_Error.Msg_Type.Infrmation)
             Else
-                MsgBox(DataStringJson_Ruterneed & vbNewLine & Json_Body)
+                MsgBox(Inquiry_Reply & vbNewLine & Inquiry_Result)
 
 
             End If

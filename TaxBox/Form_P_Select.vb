@@ -27,7 +27,7 @@ Public Class Form_P_Select
             List_Code = MSH.GetCheckedInGrid(xCls_Object.Code_Product.Caption)
         End If
     End Sub
-    Private Sub Form_List_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If MSH.RowCount > 0 Then Me.MSH.Grid.Focus() : Me.MSH.Grid.Select()
     End Sub
     Private Sub MSH_Z_SMA() Handles MSH.Z_SMA
@@ -44,7 +44,7 @@ Public Class Form_P_Select
     End Sub
     Private Sub SMA()
         Dim xFind As String = ""
-        Dim xDt As New Data_ParametrCollection
+        Dim xPA As New Data_ParametrCollection
         ' Each filter applies only while its checkbox is ticked, so with none ticked every product
         ' is listed.
         If CHB_Category.Checked Then
@@ -57,16 +57,16 @@ Public Class Form_P_Select
         End If
         If CHB_TypeId.Checked Then
             If Me.ProductTypeId.Check_Validate(Nothing) Then
-                ' Product type is passed as a parameter in xDt, while category and price are
+                ' Product type is passed as a parameter in xPA, while category and price are
                 ' written into the filter text.
-                xCls_Object.ProductTypeId.Set_Param(xDt, Me.ProductTypeId.Value, False)
+                xCls_Object.ProductTypeId.Set_Param(xPA, Me.ProductTypeId.Value, False)
                 xFind = xFind & xCls_Object.ProductTypeId.DB_Name_Param(" AND ", " = ")
             End If
         End If
         '------------------
         xCls_Object.Z_SQL_Option = Nothing
         ' Table_TMP references in the filter are rewritten to the real table name.
-        Public_SMA.SMA_Classes(MSH, xCls_Object, xFind.Replace(xCls_Object.Table_TMP, xCls_Object.Z_Name_Table), xDt, True, Nothing)
+        Public_SMA.SMA_Classes(MSH, xCls_Object, xFind.Replace(xCls_Object.Table_TMP, xCls_Object.Z_Name_Table), xPA, True, Nothing)
         '---------------------------------
         MSH.Z_Format_Auto()
     End Sub

@@ -52,7 +52,7 @@ Public Class Form_RPT_List
         Me.Close()
     End Sub
  
-    Private Sub Form_RPT_S_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+    Private Sub Form_RPT_List_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
     End Sub
     Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
         TabControl1_SelectedIndexChanged(Nothing, Nothing)

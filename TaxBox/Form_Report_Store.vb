@@ -32,7 +32,7 @@ Public Class Form_Report_Store
     ''' <summary>
     ''' Focus moves to the grid only when it has rows, so keyboard use starts in the results.
     ''' </summary>
-    Private Sub Form_List_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
         If MSH.RowCount > 0 Then
             MSH.Grid.Focus()
             MSH.Grid.Select()

@@ -18,7 +18,7 @@ Public Class Form_S_Customer
     End Sub
 
 
-    Sub New(Mobile As String, Gender As Integer, LastName As String, ByRef Code_Data_Result As Double)
+    Sub New(Mobile As String, CustomerType As Integer, CustomerName As String, ByRef Code_Data_Result As Double)
 
 
         ' This call is required by the designer.
@@ -26,8 +26,8 @@ Public Class Form_S_Customer
 
         ' Add any initialization after the InitializeComponent() call.
         Me.Mobile.Value = Mobile
-        Me.CustomerType.Value = Gender
-        Me.CustomerName.Value = LastName
+        Me.CustomerType.Value = CustomerType
+        Me.CustomerName.Value = CustomerName
 
         Me.Text = xCls_Object.Z_Caption
         ' The dialog runs inside the constructor. The caller's Code_Data_Result changes only when

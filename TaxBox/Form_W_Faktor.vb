@@ -167,7 +167,7 @@ Partial Public Class Form_W_Faktor
     ''' <summary>
     ''' Temp rows are removed on every close, whether or not the invoice was saved.
     ''' </summary>
-    Private Sub Form_W_Input_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub Form_W_Faktor_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Data_TMP_Delete(xCls_Obj_Items, GU_ID, xCls_Object.NEWID_Faktor.DB_Name, xCls_Object.NEWID_Faktor.Type, Nothing)
     End Sub
     ''' <summary>

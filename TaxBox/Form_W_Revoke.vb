@@ -130,10 +130,10 @@ Public Class Form_W_Revoke
             PM_MsgBox("لطفا اطلاعات کلید رمزنگاری در تعریف شعبات را تعریف کنید", Public_Error.Msg_Type.Hoshdar, "", Public_Error.MSG_Button_Type.Pish_Farz)
             Return
         End If
-        Dim Z_Sample = New TaxBox.Z_TaxCollecting(X_Store.PrivateKey.Value, X_Store.TaxServerURL.Value, X_Store.TaxID.Value)
+        Dim Taxcollect = New TaxBox.Z_TaxCollecting(X_Store.PrivateKey.Value, X_Store.TaxServerURL.Value, X_Store.TaxID.Value)
         Select Case xCls_Object.Send_Status.Value
             Case Else
-                IS_Save = InquiryReject(Z_Sample, xCls_Object.Send_Peygiry.Value)
+                IS_Save = InquiryReject(Taxcollect, xCls_Object.Send_Peygiry.Value)
         End Select
         If IS_Save Then
             Me.DialogResult = DialogResult.Yes
@@ -141,17 +141,17 @@ Public Class Form_W_Revoke
         End If
     End Sub
     ''' <summary>
-    ''' Writes the status straight to the database: 5 when no serial is returned, 4 for PROGRESS_IN
+    ''' Writes the status straight to the database: 5 when the inquiry accepts, 4 for PROGRESS_IN
     ''' or NOT_FOUND, and 3 for any other text. Only the error case returns False and keeps the form
     ''' open.
     ''' </summary>
     Function InquiryReject(Z_Send As Z_TaxCollecting, Send_Peygiry As String) As Boolean
-        Dim Send_Serial As String = Nothing
-        Dim Result As String = Z_Send.InquiryByReferenceId(Send_Peygiry, Send_Serial)
+        Dim Inquiry_Result As String = Nothing
+        Dim Result As String = Z_Send.InquiryByReferenceId(Send_Peygiry, Inquiry_Result)
         Dim X_Param = New Data_ParametrCollection
         ' Case Nothing also matches an empty string, since VB string comparison treats Nothing and
         ' "" as equal.
-        Select Case Send_Serial
+        Select Case Inquiry_Result
             Case Nothing
                 Dim SQL = xCls_Object.SQL_Update_Status(Code_Data, Z_Models.MVC_Classes.Status_Type.Ebtal)
                 Data_Data_PR(SQL, X_Param, 0)
@@ -173,7 +173,7 @@ Public Class Form_W_Revoke
             Case Else
                 Dim SQL = xCls_Object.SQL_Update_Status(Code_Data, 3)
                 Data_Data_PR(SQL, X_Param, 0)
-                PM_MsgBox("خطا: " & Send_Serial, Public_Error.Msg_Type.Khata, "", Public_Error.MSG_Button_Type.Pish_Farz)
+                PM_MsgBox("خطا: " & Inquiry_Result, Public_Error.Msg_Type.Khata, "", Public_Error.MSG_Button_Type.Pish_Farz)
                 Return False
         End Select
     End Function
@@ -192,13 +192,13 @@ Public Class Form_W_Revoke
             PM_MsgBox("لطفا اطلاعات کلید رمزنگاری در تعریف شعبات را تعریف کنید", Public_Error.Msg_Type.Hoshdar, "", Public_Error.MSG_Button_Type.Pish_Farz)
             Return
         End If
-        Dim Z_Sample = New TaxBox.Z_TaxCollecting(X_Store.PrivateKey.Value, X_Store.TaxServerURL.Value, X_Store.TaxID.Value)
+        Dim Taxcollect = New TaxBox.Z_TaxCollecting(X_Store.PrivateKey.Value, X_Store.TaxServerURL.Value, X_Store.TaxID.Value)
         If PM_MsgBox("ایا مایل به ارسال اطلاعات به سامانه جامع مودیان مالیاتی هستید؟", Public_Error.Msg_Type.Soal, "", Public_Error.MSG_Button_Type.Pish_Farz) <> MsgBoxResult.Yes Then Return
         Dim Send_Message As String = Nothing
         Dim Send_Serial As String = Nothing
         ' Pattern and type go by zero-based list position. For example, pattern "1 - فروش" is
         ' index 0.
-        Dim Send_Peygiry = Z_Sample.Revoke_Faktor(X_Store.TaxID.Value,
+        Dim Send_Peygiry = Taxcollect.Revoke_Faktor(X_Store.TaxID.Value,
                                        X_Store.Code_Eghtesadi.Value,
                                        Olgo.SelectedIndex, FaktorType.SelectedIndex, Code_Data,
                                        Date_W_Faktor.Value, Serial_For_Revoke.Value, Send_Serial, Send_Message)
@@ -218,7 +218,7 @@ Public Class Form_W_Revoke
         xCls_Object.Send_Peygiry.Value = Send_Peygiry
         ' Waits 3 seconds on the UI thread so the system has time before the first inquiry.
         Threading.Thread.Sleep(3000)
-        IS_Save = InquiryReject(Z_Sample, Send_Peygiry)
+        IS_Save = InquiryReject(Taxcollect, Send_Peygiry)
         If IS_Save Then
             Me.DialogResult = DialogResult.Yes
             Me.Close()

@@ -13,7 +13,7 @@ Public Class MdiMainForm
 
     Private WithEvents Timer_Update As New Timer
     Dim WithEvents xUpdate_Sytetia As New ERP.Tools.Update_Sytetia("TaxBox", My.Application.Info.Version.ToString)
-    Private Sub MadiMainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub MdiMainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Checks for a new version every 10 seconds until Load_Version_Completed switches the
         ' timer off.

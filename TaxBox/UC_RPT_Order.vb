@@ -3,7 +3,7 @@ Imports TaxBox.Z_Models
 Imports ERP.Public
 
 Public Class UC_RPT_Order
-    Private Sub UC_RPT_MO_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub UC_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The designer leaves the combo at -1. Selecting index 0 here means ticking the box
         ' filters unsettled invoices unless the user changes it.
         Noe_Sanad.SelectedIndex = 0 'تسویه نشده

@@ -3,7 +3,7 @@ Imports TaxBox.Z_Models
 Public Class UC_RPT_Product
     Inherits System.Windows.Forms.UserControl
 
-    Private Sub UC_RPT_MO_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub UC_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ProductTypeId.SelectedIndex = 0
         InventoryMethod.SelectedIndex = 0
         Status.SelectedIndex = 0

@@ -3,7 +3,7 @@ Imports TaxBox.Z_Models
 
 Public Class UC_RPT_Sum
 
-    Private Sub UC_RPT_MO_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub UC_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         If UC_Date1.Value = "" Then
             UC_Date1.Reset_Date(0, -1)

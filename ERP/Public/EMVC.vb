@@ -373,19 +373,19 @@ Namespace [Public]
 
         ''' <summary>
         ''' " AND column LIKE @STID" for a text column, " AND column = @STID" for others; the column
-        ''' is the one captioned Field_Caption (else the caption column). Z_Type gets its SqlDbType.
+        ''' is the one captioned Field_Caption (else the caption column). Column_Type gets its SqlDbType.
         ''' </summary>
-        Public Function Find_SQL(ByVal Field_Caption As String, ByRef Z_Type As SqlDbType) As String
+        Public Function Find_SQL(ByVal Field_Caption As String, ByRef Column_Type As SqlDbType) As String
             Dim V As V_Object = Get_V_Objects().Where(AddressOf IS_Findable).FirstOrDefault(Function(X) X.Caption = Field_Caption)
             Dim Column As String
             If V Is Nothing Then
                 Column = "(" & Z_Name_Caption & ")"
-                Z_Type = SqlDbType.NVarChar
+                Column_Type = SqlDbType.NVarChar
             Else
                 Column = If(V.IS_Computed, "(" & V.DB_Name & ")", V.DB_Name)
-                Z_Type = V.Type
+                Column_Type = V.Type
             End If
-            If Z_Type = SqlDbType.VarChar OrElse Z_Type = SqlDbType.NVarChar Then Return " AND " & Column & " LIKE @STID"
+            If Column_Type = SqlDbType.VarChar OrElse Column_Type = SqlDbType.NVarChar Then Return " AND " & Column & " LIKE @STID"
             Return " AND " & Column & " = @STID"
         End Function
 
