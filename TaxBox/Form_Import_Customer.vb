@@ -21,7 +21,6 @@ Public Class Form_Import_Customer
     End Sub
 
     Private Sub S_Data(ByRef ID_IDENTITY As Double, ByRef Result As Boolean) Handles MyBase.Z_S_Data
-        Dim DT As New DataTable
         Dim I_Data_PC As New Data_ParametrCollection
 
         ' Saves whatever is currently staged in TMP_Customer; ID_IDENTITY is left untouched.

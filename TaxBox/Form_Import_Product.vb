@@ -21,7 +21,6 @@ Public Class Form_Import_Product
     End Sub
 
     Private Sub S_Data(ByRef ID_IDENTITY As Double, ByRef Result As Boolean) Handles MyBase.Z_S_Data
-        Dim DT As New DataTable
         Dim Pr As New Data_ParametrCollection
         ' Saves whatever TMP_Product holds from the last import. The success message appears only
         ' when Result is True.

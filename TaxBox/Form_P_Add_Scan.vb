@@ -102,8 +102,6 @@ Public Class Form_P_Add_Scan
             With xP_Category
                 ' This overwrites any name already typed, every time a category is chosen.
                 Name_Product.Value = Data_Find_Data(xP_Category, Code_P_Category.Value, .Code_P_Category, Nothing, Nothing, Nothing)
-                Dim xData_ParametrCollection As New ERP.Data.Data_ParametrCollection
-                xData_ParametrCollection.Add("@Code_P_Category", Data.SqlDbType.Int, Code_P_Category.Value, False, 0)
             End With
         End If
     End Sub

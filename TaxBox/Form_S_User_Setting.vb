@@ -222,8 +222,7 @@ _9:     ' 9
     '=============================================================================================| Start MSH
     Private Sub SMA()
         '================================================================================| Get Table From Class
-        Dim DataSource As New DataTable
-        DataSource = Public_CLasse.E_Users.Z_To_Table()
+        Dim DataSource As DataTable = Public_CLasse.E_Users.Z_To_Table()
         MSH.Z_L_Data(DataSource, False, "", "", "")
 
         '================================================================================| Format GridEx

@@ -79,8 +79,7 @@ Friend Module Public_SMA
     End Sub
 
     Public Sub MVC_Load_SQL(ByVal xTable_Type As Table_Type)
-        Dim xClass As New MVC_Classes
-        xClass = MVC_MDLS.Load_Class(xTable_Type)
+        Dim xClass As MVC_Classes = MVC_MDLS.Load_Class(xTable_Type)
         Clipboard.SetText(xClass.Create_Table())
         Clipboard.SetText(xClass.Create_Save_Params)
         Clipboard.SetText(xClass.Create_Save_Params_ERP)

@@ -44,12 +44,12 @@ Public Class Public_Users
         Dim xCategory As MVC_Classes.Category
         ' Category entries are added first, then one entry per table type that loads.
         For Each xCategory In [Enum].GetValues(GetType(MVC_Classes.Category))
-            Dim Code_Category As Integer = CStr(xCategory)
+            Dim Code_Category As Integer = xCategory
             Z_Form_Access.Add(New Form_Access(Code_Category, xCategory.ToString(), xClass.Get_Category(Code_Category)))
         Next
         For Each xTable_Type As MVC_Classes.Table_Type In [Enum].GetValues(GetType(MVC_Classes.Table_Type)).Cast(Of MVC_Classes.Table_Type)().Distinct()
             Try
-                xClass = Mdl_Public.Load_Class(CStr(xTable_Type))
+                xClass = Mdl_Public.Load_Class(xTable_Type)
                 ' Table types with no class get no access entry.
                 If xClass Is Nothing Then Continue For
                 Dim xAccess As New Form_Access(xClass.Z_Type, xClass.Z_Name_Form, xClass.Z_Caption, xClass.Z_Category)

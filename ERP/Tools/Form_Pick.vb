@@ -19,8 +19,7 @@ Namespace Tools
             StartPosition = FormStartPosition.Manual
             Font = Under.Font
             If Multi Then
-                Dim CL As New CheckedListBox With {.CheckOnClick = True}
-                Lst = CL
+                Lst = New CheckedListBox With {.CheckOnClick = True}
                 Dim Ok As New System.Windows.Forms.Button With {.Text = "تایید", .Dock = DockStyle.Bottom, .Height = 30}
                 AddHandler Ok.Click, Sub() Close_With(DialogResult.OK)
                 Controls.Add(Lst)
