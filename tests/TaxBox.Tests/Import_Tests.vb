@@ -1,5 +1,4 @@
 Imports ERP.Public.EMVC
-Imports MiniExcelLibs
 Imports TaxBox
 Imports TaxBox.Z_Models
 
@@ -9,20 +8,6 @@ Imports TaxBox.Z_Models
 ''' </summary>
 Public Class Import_Tests
     Inherits Program_Test
-
-    ''' <summary>A sheet of these rows, with no header row (the import reads every row as data).</summary>
-    Private Function Sheet(ParamArray Rows As Object()()) As String
-        Dim DT As New DataTable
-        For Each V In Rows(0)
-            DT.Columns.Add("C" & DT.Columns.Count, V.GetType())
-        Next
-        For Each R In Rows
-            DT.Rows.Add(R)
-        Next
-        Dim File_Name As String = Path.Combine(Folder, Guid.NewGuid().ToString("N") & ".xlsx")
-        MiniExcel.SaveAs(File_Name, DT, printHeader:=False)
-        Return File_Name
-    End Function
 
     ''' <summary>Loads the sheet with the form's Excel button and returns the rows of its preview; then saves.</summary>
     Private Function Import(Form As ERP.Tools.Form_Save, Button As Button, Grid As ERP.Tools.UC_Grid, File_Name As String) As Integer

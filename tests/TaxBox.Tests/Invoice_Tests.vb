@@ -39,33 +39,6 @@ Public Class Invoice_Tests
         Grid.Value = CType(Grid.DataSource, DataTable).Rows.Cast(Of DataRow)().First(Function(R) Val(R(Caption).ToString()) = Value)(0)
     End Sub
 
-    ''' <summary>A one-sheet .xlsx file of these rows (numbers, or text for strings), picked in the next file dialog.</summary>
-    Private Sub Choose_Sheet(ByVal ParamArray Rows As Object()())
-        Dim Name As String = Path.Combine(Folder, Guid.NewGuid().ToString("N") & ".xlsx")
-        Dim Cell = Function(V As Object) If(TypeOf V Is String, $"<c t=""inlineStr""><is><t>{V}</t></is></c>", $"<c><v>{V}</v></c>")
-        Dim Parts As New Dictionary(Of String, String) From {
-            {"[Content_Types].xml", "<Types xmlns=""http://schemas.openxmlformats.org/package/2006/content-types""><Default Extension=""rels"" ContentType=""application/vnd.openxmlformats-package.relationships+xml""/><Default Extension=""xml"" ContentType=""application/xml""/><Override PartName=""/xl/workbook.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.sheet.main+xml""/><Override PartName=""/xl/worksheets/sheet1.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml""/></Types>"},
-            {"_rels/.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/officeDocument"" Target=""xl/workbook.xml""/></Relationships>"},
-            {"xl/workbook.xml", "<workbook xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships""><sheets><sheet name=""Sheet1"" sheetId=""1"" r:id=""rId1""/></sheets></workbook>"},
-            {"xl/_rels/workbook.xml.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/worksheet"" Target=""worksheets/sheet1.xml""/></Relationships>"},
-            {"xl/worksheets/sheet1.xml", "<worksheet xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main""><sheetData>" &
-                String.Concat(Rows.Select(Function(R) "<row>" & String.Concat(R.Select(Cell)) & "</row>")) & "</sheetData></worksheet>"}}
-        Using Zip = IO.Compression.ZipFile.Open(Name, IO.Compression.ZipArchiveMode.Create)
-            For Each Part In Parts
-                Using W As New StreamWriter(Zip.CreateEntry(Part.Key).Open())
-                    W.Write(Part.Value)
-                End Using
-            Next
-        End Using
-        On_Dialog(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic),
-            Sub(D)
-                Dim Owner = D.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(D)
-                Dim Field = Function(N As String) GetType(FileDialog).GetField(N, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Owner)
-                CType(Field("fileNameComboBox"), ComboBox).Text = Name
-                CType(Field("openSaveButton"), System.Windows.Forms.Button).PerformClick()
-            End Sub)
-    End Sub
-
     Private Shared Function Count(ByVal SQL As String) As Integer
         Return CInt(Val(Public_Data.Data_Find_Data_PR(SQL, Nothing)))
     End Function
@@ -266,13 +239,13 @@ Public Class Invoice_Tests
         Pump()
         R.TabControl1.SelectedTab = R.TabPage3
         ' Barcode and quantity; a barcode of no product is left out.
-        Choose_Sheet({"6260002", 3}, {"6260001", 2}, {"999", 1})
+        On_File_Dialog(Sheet({"6260002", 3}, {"6260001", 2}, {"999", 1}))
         R.CMD_Import_Excel.PerformClick()
         Pump()
         Assert.Equal(2, R.MSH.RowCount)
         Assert.Equal(5, Count("SELECT SUM(Num_Factor) FROM W_Input_Items_TMP"))
         ' Barcodes stored as number cells.
-        Choose_Sheet({6260000000011L, 4})
+        On_File_Dialog(Sheet({6260000000011L, 4}))
         R.CMD_Import_Excel.PerformClick()
         Pump()
         Assert.Equal(4, Count("SELECT Num_Factor FROM W_Input_Items_TMP WHERE Code_Product = 3"))
@@ -282,7 +255,7 @@ Public Class Invoice_Tests
         Pump()
         F.TabControl1.SelectedTab = F.TabPage3
         ' Product, quantity, unit, price, discount, tax rate, cash.
-        Choose_Sheet({1, 3, 1, 1000, 100, 10, 0}, {2, 2, 1, 500, 0, 10, 0})
+        On_File_Dialog(Sheet({1, 3, 1, 1000, 100, 10, 0}, {2, 2, 1, 500, 0, 10, 0}))
         F.CMD_Import_Excel.PerformClick()
         Pump()
         Assert.Equal(2, F.MSH.RowCount)

@@ -82,6 +82,20 @@ Public MustInherit Class Program_Test
         Dialogs.Add(New KeyValuePair(Of Type, Action(Of System.Windows.Forms.Form))(Kind, Act))
     End Sub
 
+    ''' <summary>A sheet of these rows, with no header row (the import reads every row as data).</summary>
+    Protected Function Sheet(ParamArray Rows As Object()()) As String
+        Dim DT As New DataTable
+        For Each V In Rows(0)
+            DT.Columns.Add("C" & DT.Columns.Count, V.GetType())
+        Next
+        For Each R In Rows
+            DT.Rows.Add(R)
+        Next
+        Dim File_Name As String = Path.Combine(Folder, Guid.NewGuid().ToString("N") & ".xlsx")
+        MiniExcelLibs.MiniExcel.SaveAs(File_Name, DT, printHeader:=False)
+        Return File_Name
+    End Function
+
     ''' <summary>The next file dialog opens File_Name (typed into its name box, Open pressed).</summary>
     Protected Sub On_File_Dialog(ByVal File_Name As String)
         On_Dialog(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic),

@@ -120,17 +120,6 @@ Public Class Report_Tests
         Assert.Equal({1.0, 3.0}, Products(R))
     End Sub
 
-    ''' <summary>Answers the next file dialog with the file Name.</summary>
-    Private Sub Choose_File(ByVal Name As String)
-        On_Dialog(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic),
-            Sub(D)
-                Dim Owner = D.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(D)
-                Dim Field = Function(N As String) GetType(FileDialog).GetField(N, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Owner)
-                CType(Field("fileNameComboBox"), ComboBox).Text = Name
-                CType(Field("openSaveButton"), System.Windows.Forms.Button).PerformClick()
-            End Sub)
-    End Sub
-
     <Fact>
     Public Sub A_backup_is_attached_again_when_the_database_is_missing()
         Add_Product(1, 100, 0)
@@ -138,7 +127,7 @@ Public Class Report_Tests
         Main.Show()
         Pump()
         Dim Zip As String = Path.Combine(Folder, "backup.zip")
-        Choose_File(Zip)
+        On_File_Dialog(Zip)
         Main.MT_S_Back.PerformClick()
         Pump()
         Assert.Contains("پشتیبانگیری با موفقیت انجام شد", String.Join("|", Messages))
