@@ -26,17 +26,6 @@ Public Class Form_Tests
         Return CInt(Public_Data.Data_Find_Data_PR("SELECT COUNT(*) FROM " & Table, Nothing))
     End Function
 
-    ''' <summary>Runs Act on the next modal dialog of type T that opens (a picker's list or tree).</summary>
-    Private Shared Sub On_Dialog(Of T As System.Windows.Forms.Form)(Act As Action(Of T))
-        Dim W As New Timer With {.Interval = 100, .Enabled = True}
-        AddHandler W.Tick, Sub()
-                               Dim F As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(X) X.Modal AndAlso X.Visible)
-                               If F Is Nothing Then Exit Sub
-                               W.Dispose()
-                               Act(F)
-                           End Sub
-    End Sub
-
     Private Shared Function Find_Button(Parent As Control, Text As String) As System.Windows.Forms.Button
         For Each C As Control In Parent.Controls
             If TypeOf C Is System.Windows.Forms.Button AndAlso C.Text = Text Then Return C
