@@ -67,7 +67,7 @@ Public Class Form_Import_Customer
                 If DT.Columns.Count > 8 Then
                     DT.Columns(8).ColumnName = "Code_Store"
                 Else
-                    DT.Columns.Add("Code_Store", SqlDbType.BigInt.GetType())
+                    DT.Columns.Add("Code_Store", GetType(Long))
                 End If
 
                 ' The grid reloads from TMP_Customer only after the upload succeeds, so it shows

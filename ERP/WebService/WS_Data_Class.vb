@@ -420,7 +420,7 @@ Namespace WebService
                             For I As Integer = 0 To Cols.Count - 1
                                 Dim P As DbParameter = Cmd.CreateParameter()
                                 P.ParameterName = "@P" & I
-                                P.Value = If(TypeOf Row(I) Is [Enum], Convert.ToInt64(Row(I)), Row(I))
+                                P.Value = Row(I)
                                 Cmd.Parameters.Add(P)
                             Next
                             Cmd.ExecuteNonQuery()
@@ -436,7 +436,7 @@ Namespace WebService
         End Function
 
         Private Shared Function Column_Type(ByVal T As Type) As String
-            If T.IsEnum OrElse T Is GetType(Long) OrElse T Is GetType(Integer) OrElse T Is GetType(Short) OrElse T Is GetType(Byte) Then Return "BIGINT"
+            If T Is GetType(Long) OrElse T Is GetType(Integer) OrElse T Is GetType(Short) OrElse T Is GetType(Byte) Then Return "BIGINT"
             If T Is GetType(Double) OrElse T Is GetType(Single) OrElse T Is GetType(Decimal) Then Return "FLOAT"
             If T Is GetType(Boolean) Then Return "BIT"
             If T Is GetType(Date) Then Return "DATETIME"
