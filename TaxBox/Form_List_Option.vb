@@ -21,10 +21,11 @@ Module Form_List_Option
                     PM_MsgBox("فاکتور قابل برگشت نمی باشد")
                     Return False
             End Select
-            Dim F As New Form_W_Faktor(Code_Data, True, True)
-            If F.ShowDialog() = Windows.Forms.DialogResult.Yes Then
-                Return True
-            End If
+            Using F As New Form_W_Faktor(Code_Data, True, True)
+                If F.ShowDialog() = Windows.Forms.DialogResult.Yes Then
+                    Return True
+                End If
+            End Using
         End If
         Return False
     End Function
@@ -93,17 +94,19 @@ Module Form_List_Option
     ''' Returns True only when the form closes with DialogResult.Yes.
     ''' </summary>
     Public Function Option_V_Sarrsid_Faktor(ByVal Code_Data As Double, ByVal IS_Faktor As Boolean) As Boolean
-        Dim F As New Form_W_Faktor(Code_Data, IS_Faktor)
-        If F.ShowDialog() = Windows.Forms.DialogResult.Yes Then
-            Return True
-        End If
+        Using F As New Form_W_Faktor(Code_Data, IS_Faktor)
+            If F.ShowDialog() = Windows.Forms.DialogResult.Yes Then
+                Return True
+            End If
+        End Using
         Return False
     End Function
     Public Function Option_V_Sarrsid_Sarfasl(ByVal Code_Data As Double, ByVal IS_Import As Boolean) As Boolean
-        Dim F As New Form_S_Customer(Code_Data, IS_Import)
-        If F.ShowDialog() = Windows.Forms.DialogResult.Yes Then
-            Return True
-        End If
+        Using F As New Form_S_Customer(Code_Data, IS_Import)
+            If F.ShowDialog() = Windows.Forms.DialogResult.Yes Then
+                Return True
+            End If
+        End Using
         Return False
     End Function
 
