@@ -3,9 +3,9 @@ Public Class Form_P_Add_Scan
     Public Sub New(ByRef Barcode As String, ByRef Category_Code As Long)
         InitializeComponent()
         Me.Text = xCls_Object.Z_Caption
-        ' Only the first 8 characters are kept, e.g. a 13-digit barcode becomes its first 8
-        ' digits. Gtin is disabled, so this value becomes the product code, SKU and GTIN.
-        Gtin.Value = Strings.Left(Barcode, 8)
+        ' The whole barcode is kept.
+        ' Gtin is disabled, so this value becomes the product code, SKU and GTIN.
+        Gtin.Value = Barcode
         Code_P_Category.Value = Category_Code
         ' ShowDialog runs inside the constructor, so the form is closed when New returns. Results
         ' go back through the ByRef arguments: Yes returns the chosen category, and any other
