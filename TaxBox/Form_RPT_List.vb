@@ -74,7 +74,7 @@ Public Class Form_RPT_List
                 TabControl1_SelectedIndexChanged(Nothing, Nothing)
                 CMD_Report_Click(Me.CMD_Report_1, Nothing)
             Case E_Report_Type.Order_Items
-                Me.TabControl1.SelectedIndex = 5
+                Me.TabControl1.SelectedIndex = 4
                 TabControl1_SelectedIndexChanged(Nothing, Nothing)
                 CMD_Report_Click(Me.CMD_Report_2, Nothing)
             Case E_Report_Type.In_Out
@@ -324,6 +324,7 @@ Public Class Form_RPT_List
         End If
     End Sub
     Sub SMA_Last_Price_List(ByVal SQL_Product As String)
+        Noe_Report = Table_Type._SMA_SHOBE
         If SQL_Product = Nothing Then SQL_Product = " "
         Report_Name = "Mojodi_Report"
         Report_Caption = "گزارش قیمت شعبه"
@@ -334,11 +335,11 @@ Public Class Form_RPT_List
                 Select @cols = STUFF((SELECT ',' + QUOTENAME(Code_Store) from S_Store group by Code_Store order by Code_Store FOR XML PATH(''), TYPE).value('.', 'NVARCHAR(MAX)'),1,1,'')
                 Set @query = N'SELECT Code_Product as [کد محصول],Name_Product as [نام محصول], Gtin AS [بارکد]
                                 ,Name_P_Category as [نام دسته], Name_P_Brand as [برند]
-                                ,isnull((Select TOP 1 NewPrice FROM SH_NewPrice_Items SS Inner Join SH_NewPrice S On S.Code_NewPrice = SS.Code_NewPrice Where SS.Code_Product=P.Code_Product AND List_Store IS NULL Order By ID_NewPrice),Price) AS [آخرین قیمت عمومی]
+                                ,isnull((Select TOP 1 NewPrice FROM SH_NewPrice_Items SS Inner Join SH_NewPrice S On S.Code_NewPrice = SS.Code_NewPrice Where SS.Code_Product=P.Code_Product AND List_Store IS NULL Order By ID_NewPrice DESC),Price) AS [آخرین قیمت عمومی]
                                 ,' + @cols + N' from 
                              (
 								                Select Distinct P_Product.Code_Product,Name_Product,Gtin,Name_P_Category,Name_P_Brand,List_Store AS Code_Store,Price
-                                ,LAST_VALUE(NewPrice) OVER (Partition BY Gtin order BY DATE_SH_NewPrice ROWS BETWEEN UNBOUNDED PRECEDING AND UNBOUNDED FOLLOWING) AS LAST_Price 
+                                ,LAST_VALUE(NewPrice) OVER (Partition BY Gtin, List_Store order BY DATE_SH_NewPrice ROWS BETWEEN UNBOUNDED PRECEDING AND UNBOUNDED FOLLOWING) AS LAST_Price 
                                 From P_Product 
 								                Left Join SH_NewPrice_Items SS On P_Product.Code_Product = SS.Code_Product 
 								                Left Join SH_NewPrice S On S.Code_NewPrice = SS.Code_NewPrice
