@@ -161,7 +161,7 @@ Public Class Form_Report_Store
 ,(SELECT SUM(C.Price_POS)    FROM SH_Checkout C WHERE Left(S.Date_SH_Order,@L) = Left(C.Date_SH_Checkout,@L) AND C.Date_SH_Checkout Between @Date1 AND @Date2  AND S.Code_Store = C.Code_Store) AS [بستن صندوق:POS] -- N:21
 
 ,(SELECT SUM(P.Price) FROM SH_Payment_Pos P WHERE Left(S.Date_SH_Order,@L) = Left(P.Date_SH_Payment_Pos,@L) AND P.Date_SH_Payment_Pos Between @Date1 AND @Date2  AND S.Code_Store = P.Code_Store) AS [جمع POS] -- N:22
-,(SELECT ISNULL(SUM(P.Price),0) FROM SH_Payment_Pos P WHERE Left(S.Date_SH_Order,@L) = Left(P.Date_SH_Payment_Pos,@L) AND P.Date_SH_Payment_Pos Between @Date1 AND @Date2  AND S.Code_Store = P.Code_Store) -(SELECT ISNULL(SUM(C.Price_POS),0)    FROM SH_Checkout C WHERE Left(S.Date_SH_Order,@L) = Left(C.Date_SH_Checkout,@L) AND S.Code_Store = C.Code_Store) AS [اختلاف POS] -- N:23
+,(SELECT ISNULL(SUM(P.Price),0) FROM SH_Payment_Pos P WHERE Left(S.Date_SH_Order,@L) = Left(P.Date_SH_Payment_Pos,@L) AND P.Date_SH_Payment_Pos Between @Date1 AND @Date2  AND S.Code_Store = P.Code_Store) -(SELECT ISNULL(SUM(C.Price_POS),0)    FROM SH_Checkout C WHERE Left(S.Date_SH_Order,@L) = Left(C.Date_SH_Checkout,@L) AND C.Date_SH_Checkout Between @Date1 AND @Date2  AND S.Code_Store = C.Code_Store) AS [اختلاف POS] -- N:23
 
 
 ,(SELECT SUM(D.Price_Cash) FROM SH_DepositBank D WHERE Left(S.Date_SH_Order,@L) = Left(D.Date_SH_DepositBank,@L) AND D.Date_SH_DepositBank Between @Date1 AND @Date2  AND S.Code_Store = D.Code_Store) AS [مبلغ واریز به بانک] -- N:24
