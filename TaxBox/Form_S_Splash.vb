@@ -68,6 +68,7 @@ Public NotInheritable Class Form_S_Splash
                             If Public_Main.PM_User_Check(UDA(1), UDA(2)) Then
                                 MdiMainForm.Show()
                                 Me.Close()
+                                Return True
                             End If
                         End If
                     End If
