@@ -69,9 +69,9 @@ Public Class Form_S_User_Setting
         End If
     End Sub
     Private Sub S_Data(ByRef ID_IDENTITY As Double, ByRef Result As Boolean) Handles Me.Z_S_Data
-        ' The same key encrypts En_C, PLW and LVU below. User_Hash gives one key whatever the
-        ' argument, so the rights read back in L_Data and at login after any save.
-        Dim Save_Hash As String = xCls_Object.User_Hash(Pass1.Enabled)
+        ' The same key encrypts En_C, PLW and LVU below. L_Data and the login decrypt with
+        ' User_Hash(False) too, so the rights read back after any save.
+        Dim Save_Hash As String = xCls_Object.User_Hash(False)
 
         Dim New_User As New Z_Models.S_User_Setting
         With New_User
