@@ -192,7 +192,7 @@ Public Class Form_W_Faktoritems
     End Sub
 
     Private Sub Tax_Rate_Other1_TextChanged(Sender As Object, e As EventArgs) Handles Tax_Rate_Other1.TextChanged
-        Tax_Price_Other2.Value = Tax_Rate_Other1.Val_Value
+        Tax_Price_Other1.Value = Tax_Rate_Other1.Val_Value
     End Sub
 
     Private Sub Tax_Rate_Other2_TextChanged(Sender As Object, e As EventArgs) Handles Tax_Rate_Other2.TextChanged
