@@ -42,7 +42,7 @@ Public Class Form_W_Input
         Dim xList = New Data_ParametrCollection
         xCls_Obj_Items.Code_W_Input.Set_Param(xList, Code_Data, False)
         ' Clearing first keeps a reload from staging the same items twice.
-        Data_TMP_Delete(xCls_Obj_Items, GU_ID, xCls_Object.NEWID_Faktor.DB_Name, SqlDbType.Decimal, Nothing)
+        Data_TMP_Delete(xCls_Obj_Items, GU_ID, xCls_Object.NEWID_Faktor.DB_Name, xCls_Object.NEWID_Faktor.Type, Nothing)
         Data_TMP_Insert(xCls_Obj_Items, xCls_Object.NEWID_Faktor.DB_Name, GU_ID, xList, xCls_Obj_Items.Code_W_Input.DB_Name_Param(" Where ", " = "))
         ' From here on, every item read, write and delete on xCls_Obj_Items goes to the temporary
         ' table.
@@ -119,8 +119,8 @@ Public Class Form_W_Input
         If Not Code_Product.Check_Validate(Nothing) Then Return
         If Not Num_Factor.Check_Validate(Nothing) Then Return
         Dim xCls_Prd As New Z_Models.P_Product
-        If Data_Get(xCls_Prd, Code_Product.Value, Nothing, Nothing) Then
-            If xCls_Prd Is Nothing Then Exit Sub
+        If Data_Get(xCls_Prd, Code_Product.Value, Nothing, Nothing) = False OrElse xCls_Prd Is Nothing Then
+            Exit Sub
         End If
         If S_DATA_Item() Then SMA()
     End Sub

@@ -34,7 +34,7 @@ Partial Public Class Form_W_Return
         End If
         Dim xPrms As New ERP.Data.Data_ParametrCollection
         xCls_Obj_Items.Code_W_Return.Set_Param(xPrms, Code_Data, False)
-        Data_TMP_Delete(xCls_Obj_Items, GU_ID, xCls_Object.NEWID_Faktor.DB_Name, SqlDbType.Decimal, Nothing)
+        Data_TMP_Delete(xCls_Obj_Items, GU_ID, xCls_Object.NEWID_Faktor.DB_Name, xCls_Object.NEWID_Faktor.Type, Nothing)
         ' Saved items of this return are copied into the temp table under GU_ID, after any
         ' leftovers under that key are cleared.
         Data_TMP_Insert(xCls_Obj_Items, xCls_Object.NEWID_Faktor.DB_Name, GU_ID, xPrms, xCls_Obj_Items.Code_W_Return.DB_Name_Param(" Where ", " = "))
