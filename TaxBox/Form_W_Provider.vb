@@ -60,7 +60,7 @@ Public Class Form_W_Provider
             .Status.Value = Status.Value
             .ShortDescription.Value = ShortDescription.Value
             .Code_User.Value = E_Users.Code_User
-            .Date_Create.Value = Now
+            .Date_Create.Value = If(Code_Data = 0, Now, Me.xCls_Object.Date_Create.Value)
             .Date_Update.Value = Now
             .Save_Setting.Value = PM_Save_Setting()
         End With

@@ -115,6 +115,10 @@ Public Class Form_Tests
         Dim Provider = Opened(New Form_W_Provider(1))
         Assert.Equal(1, Provider.Gender.Value)
         Assert.Equal("تهران", Provider.ShortDescription.Value)
+        ' An edit keeps the date the supplier was first saved.
+        Public_Data.Data_Data_PR("UPDATE W_Provider SET Date_Create = '2020-01-01'")
+        Save(New Form_W_Provider(1), Sub(F) F.ShortDescription.Value = "کرج")
+        Assert.Equal(#2020-01-01#, CDate(Public_Data.Data_Find_Data_PR("SELECT Date_Create FROM W_Provider", Nothing)))
 
         Save(New Form_S_Customer, Sub(F)
                                       F.CustomerName.Value = "علی" : F.CustomerType.Value = 1 : F.Code_S_City.Value = 1
