@@ -107,7 +107,8 @@ Public Class MdiMainForm
         TabControl1.TabPages.Add(NewTab)
         TabControl1.SelectedTab = NewTab
         AddHandler FRM.Disposed, AddressOf From_Disposed
-        ' If Show throws, the tab and form are taken out again so no empty tab is left behind.
+        ' If Show throws, the tab and form are taken out again and the form is disposed, so no empty
+        ' tab is left behind.
         Try
             FRM.Show()
             NewTab.Text = FRM.Text
@@ -115,6 +116,7 @@ Public Class MdiMainForm
             NewTab.Controls.Remove(FRM)
             TabControl1.TabPages.Remove(NewTab)
             NewTab = Nothing
+            FRM.Dispose()
         End Try
     End Sub
 
