@@ -603,8 +603,9 @@ Module Public_Data
         Dim db_Name As String = Nothing
         db_Name = WS_Data.E_Data.db_Name
         Dim xFrm As New Form_BackUP(File_Zip, db_Name)
-        ' The backup runs with the database name and file chosen on the form, whether or not the
-        ' form was confirmed.
+        ' The backup runs with the database name and file chosen on the form. Without a chosen
+        ' file, nothing is backed up.
+        If File_Zip = Nothing Then Exit Sub
         If WS_Data.WS_BackUp_Data(db_Name, File_Zip) Then
             Public_Main.PM_MsgBox("پشتیبانگیری با موفقیت انجام شد", Msg_Type.Information)
         Else

@@ -126,6 +126,11 @@ Public Class Report_Tests
         Dim Main As New MdiMainForm
         Main.Show()
         Pump()
+        ' A cancelled file dialog backs nothing up and tells of no failure.
+        On_Dialog(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic), Sub(F) F.CancelButton.PerformClick())
+        Main.MT_S_Back.PerformClick()
+        Pump()
+        Assert.Empty(Messages)
         Dim Zip As String = Path.Combine(Folder, "backup.zip")
         On_File_Dialog(Zip)
         Main.MT_S_Back.PerformClick()
