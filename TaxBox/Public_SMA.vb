@@ -80,10 +80,8 @@ Friend Module Public_SMA
 
     Public Sub MVC_Load_SQL(ByVal xTable_Type As Table_Type)
         Dim xClass As MVC_Classes = MVC_MDLS.Load_Class(xTable_Type)
-        Clipboard.SetText(xClass.Create_Table())
-        Clipboard.SetText(xClass.Create_Save_Params)
-        Clipboard.SetText(xClass.Create_Save_Params_ERP)
-        Clipboard.SetText(xClass.Create_Load_Params)
+        Clipboard.SetText(xClass.Create_Table() & vbCrLf & xClass.Create_Save_Params & vbCrLf &
+                          xClass.Create_Save_Params_ERP & vbCrLf & xClass.Create_Load_Params)
     End Sub
 
     ''' <summary>
