@@ -33,7 +33,7 @@ Public Class W_Return
     ''' Property initializers run in declaration order. Code_Store_2 must stay above this line, or
     ''' its DB_Name is read before it is set. When no store matches, the subquery yields NULL.
     ''' </summary>
-    Public Property Name_Store_2 As New V_Object($"(Select {New S_Store().Name_Store.DB_Name} From {New S_Store().Z_Name_Table} F2 Where {Table_TMP}.{Code_Store_2.DB_Name}= F2.{Code_Store_2.DB_Name})", "فروشگاه مقصد", ERP.Public.EMVC.V_Object.DataType.Text, 50, True, ERP.Public.EMVC.V_Object.List_View_Type.Show_Filtered)
+    Public Property Name_Store_2 As New V_Object($"(Select {New S_Store().Name_Store.DB_Name} From {New S_Store().Z_Name_Table} F2 Where {Table_TMP}.{Code_Store_2.DB_Name}= F2.Code_Store)", "فروشگاه مقصد", ERP.Public.EMVC.V_Object.DataType.Text, 50, True, ERP.Public.EMVC.V_Object.List_View_Type.Show_Filtered)
     Public Property NEWID_Faktor As New V_Object("NEWID_Faktor", "NEWID_Faktor",
                                                     ERP.Public.EMVC.V_Object.DataType.Binary, 0, False,
                                                      ERP.Public.EMVC.V_Object.List_View_Type.Hide)

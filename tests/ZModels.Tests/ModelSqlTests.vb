@@ -58,6 +58,9 @@ Public Class ModelSqlTests
         Dim ISQL As String = I.SQL_List()
         Assert.Contains("Where W_Faktor_Items_TMP.Code_Product= F2.Code_Product", ISQL)
         Assert.DoesNotContain(I.Table_TMP, ISQL)
+
+        ' The destination store's name is looked up by the store table's own key.
+        Assert.Contains("Where W_Return.Code_Store_2= F2.Code_Store)", New W_Return().SQL_List())
     End Sub
 
     <Fact>
