@@ -96,10 +96,11 @@ Public MustInherit Class Program_Test
         Return File_Name
     End Function
 
-    ''' <summary>The next file dialog opens File_Name (typed into its name box, Open pressed).</summary>
+    ''' <summary>The next file dialog opens File_Name (typed into its name box, Open pressed); Nothing cancels it.</summary>
     Protected Sub On_File_Dialog(ByVal File_Name As String)
         On_Dialog(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic),
                   Sub(F)
+                      If File_Name Is Nothing Then F.CancelButton.PerformClick() : Return
                       F.Controls.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) AndAlso C.DropDownStyle = ComboBoxStyle.DropDown).Text = File_Name
                       F.AcceptButton.PerformClick()
                   End Sub)

@@ -127,7 +127,7 @@ Public Class Report_Tests
         Main.Show()
         Pump()
         ' A cancelled file dialog backs nothing up and tells of no failure.
-        On_Dialog(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic), Sub(F) F.CancelButton.PerformClick())
+        On_File_Dialog(Nothing)
         Main.MT_S_Back.PerformClick()
         Pump()
         Assert.Empty(Messages)
