@@ -3,8 +3,7 @@ Public Class Form_P_Add_Scan
     Public Sub New(ByRef Barcode As String, ByRef Category_Code As Long)
         InitializeComponent()
         Me.Text = xCls_Object.Z_Caption
-        ' The whole barcode is kept.
-        ' Gtin is disabled, so this value becomes the product code, SKU and GTIN.
+        ' Gtin is disabled, so the whole barcode becomes the product code, SKU and GTIN.
         Gtin.Value = Barcode
         Code_P_Category.Value = Category_Code
         ' ShowDialog runs inside the constructor, so the form is closed when New returns. Results
