@@ -116,13 +116,13 @@ Public Class Form_List
             ' closes. Otherwise the caller has to show the form itself.
             XDIAL = ShowDialog()
             If XDIAL = Windows.Forms.DialogResult.Yes Then
-                Code_Data = Me.Code_Data
+                Code_Data = If(IS_Multi_Select, 1, Me.Code_Data)
                 Code_Data_List = Me.Code_Data_List
                 Data_Name_List = Me.Data_Name_List
 
             Else
                 If IS_Multi_Select Then
-                    If Me.Code_Data_List.Count > 0 Then
+                    If Me.Code_Data_List IsNot Nothing AndAlso Me.Code_Data_List.Count > 0 Then
                         Code_Data_List = Me.Code_Data_List
                         Data_Name_List = Me.Data_Name_List
                         ' In this case Code_Data is set to 1 only to mark that a multi-selection
@@ -215,7 +215,7 @@ Public Class Form_List
                 MSH.Z_Row_Style(Col_Status, Janus.Windows.GridEX.ConditionOperator.Equal, "برگشت/موفق", 0, Col_Status, Color.SlateBlue, Nothing)
                 MSH.Z_Row_Style(Col_Status, Janus.Windows.GridEX.ConditionOperator.Equal, "برگشت/خطا", 0, Col_Status, Color.Red, Nothing)
 
-                cmdPrint.Visible = True
+                cmdPrint.Visible = Form_Access Is Nothing OrElse Form_Access.IS_Print
                 cmdOption1.Visible = True
                 cmdOption1.Text = "ابطال فاکتور"
                 cmdOption1.Width = 120

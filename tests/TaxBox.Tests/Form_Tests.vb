@@ -288,11 +288,17 @@ Public Class Form_Tests
         Assert.Equal(2.0, Category.Code_Category_Parent.Value)
 
         Dim Codes As New List(Of Long), Names As New List(Of String)
+        ' Select with nothing checked keeps the picker open; closing it then picks nothing.
+        On_Dialog(Of Form_List)(Sub(F)
+                                    F.cmdSelect.PerformClick()
+                                    F.Close()
+                                End Sub)
+        Assert.Equal(0.0, Public_SMA.SMA_Show(Table_Type.S_Store, , True, True, Codes, Names))
         On_Dialog(Of Form_List)(Sub(F)
                                     F.MSH.Grid.GetDataRows()(0).Cells(0).Value = True
                                     F.cmdSelect.PerformClick()
                                 End Sub)
-        Public_SMA.SMA_Show(Table_Type.S_Store, , True, True, Codes, Names)
+        Assert.Equal(1.0, Public_SMA.SMA_Show(Table_Type.S_Store, , True, True, Codes, Names))
         Assert.Equal({1L}, Codes)
         Assert.Equal({"فروشگاه مرکزی"}, Names)
     End Sub

@@ -73,15 +73,19 @@ Public Class Start_Tests
     End Sub
 
     <Fact>
-    Public Sub A_table_without_an_access_entry_opens_and_one_without_the_list_right_leaves_no_tab()
+    Public Sub A_table_without_an_access_entry_opens_and_one_without_the_list_right_leaves_no_tab_and_one_without_the_print_right_shows_no_print()
         Dim Access = Public_CLasse.E_Users.Z_Form_Access
         Access.RemoveAll(Function(A) A.Name = MVC_MDLS.Load_Class(Table_Type.MT_P_Product).Z_Name_Form)
         Access.First(Function(A) A.Name = MVC_MDLS.Load_Class(Table_Type.MT_S_Country).Z_Name_Form).IS_List = False
+        Access.First(Function(A) A.Name = MVC_MDLS.Load_Class(Table_Type.MT_S_Faktor).Z_Name_Form).IS_Print = False
 
         Main.MT_P_Product.PerformClick()
         Main.MT_S_Country.PerformClick()
         Pump()
         Assert.Equal(1, Main.TabControl1.TabPages.Count)
         Assert.True(List_In(Main.TabControl1.SelectedTab).CmdNew.Visible)
+        Main.MT_Faktor.PerformClick()
+        Pump()
+        Assert.False(List_In(Main.TabControl1.SelectedTab).cmdPrint.Visible)
     End Sub
 End Class
