@@ -64,17 +64,19 @@ Public Class Form_RPT_List
             Me.UC_RPT_Order1.CHB_Store.Checked = True
             Me.UC_RPT_Order1.CHB_Date.Checked = True
             Me.UC_RPT_Order1.List_Store.Value = RS_Code_Store
+            Me.UC_RPT_Order1.UC_Date1.Value = RS_Date_Report_Az
+            Me.UC_RPT_Order1.UC_Date2.Value = RS_Date_Report_Ta
         End If
         Select Case RS_Report_Type
             Case 0
                 CMD_Report_Click(Me.CMD_Report_1, Nothing)
                 TabControl1_SelectedIndexChanged(Nothing, Nothing)
             Case E_Report_Type.Order
-                Me.TabControl1.SelectedIndex = 4
+                Me.TabControl1.SelectedIndex = 1
                 TabControl1_SelectedIndexChanged(Nothing, Nothing)
                 CMD_Report_Click(Me.CMD_Report_1, Nothing)
             Case E_Report_Type.Order_Items
-                Me.TabControl1.SelectedIndex = 4
+                Me.TabControl1.SelectedIndex = 1
                 TabControl1_SelectedIndexChanged(Nothing, Nothing)
                 CMD_Report_Click(Me.CMD_Report_2, Nothing)
             Case E_Report_Type.In_Out
@@ -102,10 +104,12 @@ Public Class Form_RPT_List
         End Select
     End Sub
     Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
-        Me.CMD_Report_1.Tag = Me.TabControl1.SelectedIndex
+        ' The designer's three tabs are the products, sales and turnover reports, numbered 0, 4 and 5
+        ' below.
+        Me.CMD_Report_1.Tag = {0, 4, 5}(Me.TabControl1.SelectedIndex)
         Me.CMD_Report_2.Visible = False
         Me.CMD_Report_3.Visible = False
-        Select Case Me.TabControl1.SelectedIndex
+        Select Case Me.CMD_Report_1.Tag
             Case 0 'محصول
                 Me.CMD_Report_1.Text = "گزارش محصولات"
                 Me.CMD_Report_2.Text = "گزارش قیمت شعبه"

@@ -120,6 +120,51 @@ Public Class Report_Tests
         Assert.Equal({1.0, 3.0}, Products(R))
     End Sub
 
+    Private Shared Sub Add_Sale(ByVal Day As String, ByVal Product As Long)
+        Dim O As New SH_Order
+        O.Date_SH_Order.Value = Day
+        O.Code_Store.Value = 1
+        O.Date_Create.Value = Now
+        Dim Code As Double
+        Assert.True(Public_Data.Data_Set(O, 0, Nothing, Code))
+        Dim I As New SH_Order_Items
+        I.Code_Order.Value = Code
+        I.Code_Product.Value = Product
+        I.Quantity.Value = 2
+        I.UnitPrice.Value = 100
+        I.PriceAmount.Value = 200
+        Assert.True(Public_Data.Data_Set(I, 0))
+    End Sub
+
+    Private Shared Function Column(ByVal R As Form_RPT_List, ByVal Caption As String) As String
+        Return String.Join(",", CType(R.MSH.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(D) D(Caption).ToString()).OrderBy(Function(C) C))
+    End Function
+
+    <Fact>
+    Public Sub The_sales_and_turnover_tabs_report_the_shop_s_sales_and_the_branch_report_keeps_its_dates()
+        Add_Product(1, 100, 0)
+        Add_Product(2, 100, 0)
+        Add_Sale("1403/05/12", 1)
+        Add_Sale("1403/06/12", 2)
+        Dim R As New Form_RPT_List
+        R.Show()
+        Pump(700)
+        R.TabControl1.SelectedIndex = 1
+        R.CMD_Report_2.PerformClick()
+        Pump()
+        Assert.Equal("1,2", Column(R, New SH_Order_Items().Code_Order.Caption))
+        R.TabControl1.SelectedIndex = 2
+        R.CMD_Report_1.PerformClick()
+        Pump()
+        Assert.Equal("2,2", Column(R, "مجموع تعداد فروش"))
+
+        ' The branch report opens the sales of its store and its dates.
+        Dim B As New Form_RPT_List(1, "1403/05/01", "1403/05/31", Form_RPT_List.E_Report_Type.Order)
+        B.Show()
+        Pump(700)
+        Assert.Equal("1403/05/12", Column(B, New SH_Order().Date_SH_Order.Caption))
+    End Sub
+
     <Fact>
     Public Sub A_backup_is_attached_again_when_the_database_is_missing()
         Add_Product(1, 100, 0)
