@@ -65,9 +65,9 @@ Public Class Form_S_Customer
     End Sub
 
     Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
-        ' Load runs after every constructor, so this 0 replaces any type they set. Only L_Data can
-        ' then put back a stored type.
-        Me.CustomerType.Value = 0
+        ' Load runs after every constructor; a new customer with no type set starts at the first
+        ' type.
+        If Me.CustomerType.Value < 0 Then Me.CustomerType.Value = 0
         If Code_Data <> 0 Then
             L_Data()
         End If

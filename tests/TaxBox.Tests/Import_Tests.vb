@@ -136,6 +136,7 @@ Public Class Import_Tests
         Assert.True(Public_Data.Data_Get(C, 0, Nothing, " WHERE Code_SF = 55"))
         Assert.Equal("09121234567", C.Mobile.Value)
         Assert.Equal("0012345678", C.NationalCode.Value)
+        Assert.Equal(1, CInt(C.CustomerType.Value))
         Assert.Equal(0, L.MSH.RowCount)
     End Sub
 
