@@ -635,7 +635,7 @@ Partial Public Class Form_W_Faktor
             PM_MsgBox("ارسال به سامانه با موفقیت انجام شد")
             Return True
 
-        ElseIf Daryafteh_Serial = "PROGRESS_IN" Then
+        ElseIf Daryafteh_Serial = "PROGRESS_IN" OrElse Daryafteh_Serial = "IN_PROGRESS" Then
 
             Data_Data_PR(xCls_Object.SQL_Update_Status(Code_Data, 4), P, 0)
             PM_MsgBox("سامانه مشغول است - دوباره استعلام کنید", Public_Error.Msg_Type.Warning)
